@@ -1,0 +1,346 @@
+Imports System.Data.OleDb
+
+
+Partial Public Class Odd2
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents TextBox154 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox153 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox152 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox151 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox150 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox149 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox148 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox147 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox146 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox145 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox144 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox143 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox142 As System.Windows.Forms.TextBox
+
+    Private Sub cmdZapisKS_Click(sender As Object, e As EventArgs)
+        Dim pretoze As Boolean = False
+        Dim ukoncobkonal As Boolean = False
+        Dim cb1 As New OleDb.OleDbCommandBuilder(da_01A)
+        Dim nanzapisovanie As String
+
+        ' Me.Controls holds only the form's direct children. Text boxes inside containers are not
+        ' checked here. Any ErrorProvider1 error aborts the save without a message.
+        For Each ctl As Control In Me.Controls      'kontrola chyby vo TextBoxoch
+            If TypeOf (ctl) Is TextBox Then
+                If ErrorProvider1.GetError(ctl) <> "" Then Exit Sub
+            End If
+        Next ctl
+
+        ' The check runs before ErrorProvider2 is read below, so the loop sees the state it
+        ' leaves.
+        KontrolaPriebZaverKS()
+
+        For Each ctl As Control In Me.Controls      'kontrola chyby vo labeloch k kontrolnym suctom
+            If (TypeOf (ctl) Is TextBox) Or (TypeOf (ctl) Is Label) Then
+                If ErrorProvider2.GetError(ctl) <> "" Then ukoncobkonal = True
+            End If
+        Next ctl
+        ' Yes saves anyway and marks chyba_ks2 True. No returns to the first checksum field
+        ' without saving.
+        If ukoncobkonal Then
+            If MessageBox.Show("Ešte ste neopravili všetky chyby, chcete vetu zapísať aj s chybami ?", "Chyba", MessageBoxButtons.YesNo, MessageBoxIcon.Question) = Windows.Forms.DialogResult.Yes Then
+                pretoze = True
+            Else
+                Me.TextBox141.Focus()
+                Me.TextBox141.Select(0, Me.TextBox141.Text.Length)
+                Return
+            End If
+        End If
+
+        ' For a new record, only the section II columns take the field values. All other figure
+        ' columns start at 0.
+        If dvNew_01A.Count = 0 Then                                             'zapise sa aj kontrolny sucet namiesto ziadneho  na zaciatku
+            dsNewRow = ds_01A.Tables("sv18_01A").NewRow()
+            dsNewRow("rok") = strRok
+            dsNewRow("mesiac") = strMesiac
+            dsNewRow("kodsko") = VyberKodsko_z.TBkodsko.Text
+            dsNewRow("icrkoko") = VyberKodsko_z.TBIcrkoko.Text
+            dsNewRow("druhsk") = VyberKodsko_z.TBDruh.Text
+            dsNewRow("zriadz") = VyberKodsko_z.TBzriadz.Text
+            dsNewRow("formaz") = VyberKodsko_z.TBFormaz.Text
+            dsNewRow("samsko") = VyberKodsko_z.TBSamsko.Text
+            ' The text is compared as a number, so it must hold a numeric value. When it is 1,
+            ' kodskom stays empty; otherwise it takes the additional school code.
+            If VyberKodsko_z.TBSamsko.Text = 1 Then
+                dsNewRow("kodskom") = ""
+            Else
+                dsNewRow("kodskom") = VyberKodsko_z.TBKodskoPrid.Text
+            End If
+            dsNewRow("P0301_02") = 0
+            dsNewRow("P0302_02") = 0
+            dsNewRow("P0303_02") = 0
+            dsNewRow("P0304_02") = 0
+            dsNewRow("P0305_02") = 0
+            dsNewRow("P0316_02") = 0
+            dsNewRow("P0116_02") = 0
+            dsNewRow("P0116_03") = 0
+            dsNewRow("P0116_04") = 0
+            dsNewRow("P0116_05") = 0
+            dsNewRow("P0116_06") = 0
+            dsNewRow("P0116_07") = 0
+            dsNewRow("P0116_08") = 0
+            dsNewRow("P0116_09") = 0
+            dsNewRow("P0116_10") = 0
+            dsNewRow("P0116_11") = 0
+            dsNewRow("P0116_12") = 0
+            dsNewRow("P0216_02") = TextBox141.Text
+            dsNewRow("P0216_03") = TextBox142.Text
+            dsNewRow("P0216_04") = TextBox143.Text
+            dsNewRow("P0216_05") = TextBox144.Text
+            dsNewRow("P0216_06") = TextBox145.Text
+            dsNewRow("P0216_07") = TextBox146.Text
+            dsNewRow("P0216_08") = TextBox147.Text
+            dsNewRow("P0216_09") = TextBox148.Text
+            dsNewRow("P0216_10") = TextBox149.Text
+            dsNewRow("P0216_11") = TextBox150.Text
+            dsNewRow("P0216_12") = TextBox151.Text
+            dsNewRow("P0216_13") = TextBox152.Text
+            dsNewRow("P0216_14") = TextBox153.Text
+            dsNewRow("P0216_15") = TextBox154.Text
+            dsNewRow("P0401_02") = 0
+            dsNewRow("P0401_03") = 0
+            dsNewRow("P0402_02") = 0
+            dsNewRow("P0402_03") = 0
+            dsNewRow("P0416_02") = 0
+            dsNewRow("P0416_03") = 0
+            If pretoze Then                         'podla hodnoty premennej pretoze dopiseme check do db alebo false
+                dsNewRow("chyba_ks2") = True
+            Else
+                dsNewRow("chyba_ks2") = False
+            End If
+            ds_01A.Tables("sv18_01A").Rows.Add(dsNewRow)
+
+            da_01A.Update(ds_01A, "sv18_01A")
+            ' currentRecordIndex points at the new row, so cmdCancel11_Click can restore from it.
+            currentRecordIndex = dodajIndexRow01A(VyberKodsko_z.TBkodsko.Text)
+
+        Else
+            ' OleDb binds each ? by position only. The parameters added below must follow this
+            ' column order, P0216_02 to P0216_15, with the school code last.
+            nanzapisovanie = "UPDATE sv18_01A SET P0216_02 = ? ,P0216_03= ? ,P0216_04= ?" &
+                            " ,P0216_05 = ? ,P0216_06= ? ,P0216_07= ?" &
+                            " ,P0216_08 = ? ,P0216_09= ? ,P0216_10= ?" &
+                            " ,P0216_11 = ? ,P0216_12= ? ,P0216_13= ?" &
+                            " ,P0216_14= ? ,P0216_15= ?" &
+                             " ,chyba_ks2= " & pretoze & " WHERE KODSKO = ?"
+
+            da_01A.SelectCommand = New OleDb.OleDbCommand(nanzapisovanie, con_01ab)
+            ' The array order matches P0216_02 to P0216_15 in the UPDATE text. Reordering the
+            ' boxes would write figures into the wrong columns.
+            For Each tb As TextBox In {TextBox141, TextBox142, TextBox143, TextBox144, TextBox145, TextBox146, TextBox147, TextBox148, TextBox149, TextBox150, TextBox151, TextBox152, TextBox153, TextBox154}
+                da_01A.SelectCommand.Parameters.AddWithValue("?", tb.Text)
+            Next tb
+            ' This value fills the WHERE KODSKO placeholder, so it has to be added after all
+            ' fourteen figures.
+            da_01A.SelectCommand.Parameters.AddWithValue("?", VyberKodsko_z.TBkodsko.Text)
+            con_01ab.Open()
+            da_01A.SelectCommand.ExecuteNonQuery()
+            con_01ab.Close()
+            iniDS_01A()
+        End If
+        MessageBox.Show("Kontrolný súčet oddielu II. bol zapísaný !", "Oznam", MessageBoxButtons.OK, MessageBoxIcon.Information)
+    End Sub
+
+    Private Sub cmdKontrolaKS_Click(sender As Object, e As EventArgs)
+        KontrolaPriebZaverKS()
+    End Sub
+
+    Private Sub cmbJazykyOprava_SelectedIndexChanged(sender As Object, e As EventArgs)
+        ' "o" marks correction of a stored language. cmdVymazJazyk_Click allows deleting only in
+        ' this mode.
+        ZapisOprava = "o"
+
+        enabluj101()
+
+        Dim dlhyJazyk As String
+
+        dlhyJazyk = cmbJazykyOprava.SelectedItem
+
+        nacitajJazykDoTextBox(dlhyJazyk)
+
+        LabelJazyk.Text = cmbJazykyOprava.SelectedItem
+
+        Me.TextBox1.Focus()
+        Me.TextBox1.Select(0, Me.TextBox1.Text.Length)
+
+    End Sub
+
+    Private Sub cmbJazykyZapis_SelectedIndexChanged1(sender As Object, e As EventArgs)
+        ' "z" marks entry of a new language. The fields are zeroed instead of loaded from a row.
+        ZapisOprava = "z"
+
+        enabluj101()
+
+        LabelJazyk.Text = cmbJazykyZapis.SelectedItem
+        nuluj101()
+
+        Me.TextBox1.Focus()
+        Me.TextBox1.Select(0, Me.TextBox1.Text.Length)
+    End Sub
+
+    Public Sub nacitajJazykDoTextBox(dlhyJazyk As Object)
+        Dim i As Integer
+        Dim kratkyJazyk As String
+
+        kratkyJazyk = dajSkratkuJazyka(dlhyJazyk)
+
+        ' The loop does not stop at a match. If several rows share the language code, the last one
+        ' fills the fields. If none matches, the fields keep their previous values.
+        For i = 0 To dvNew_01B.Count - 1
+            If dvNew_01B(i).Item("JAZMZN") = kratkyJazyk Then
+                ' Row columns 15 to 28 map in order to TextBox1 to TextBox14.
+                TextBox1.Text = dvNew_01B(i).Item(15)
+                TextBox2.Text = dvNew_01B(i).Item(16)
+                TextBox3.Text = dvNew_01B(i).Item(17)
+                TextBox4.Text = dvNew_01B(i).Item(18)
+                TextBox5.Text = dvNew_01B(i).Item(19)
+                TextBox6.Text = dvNew_01B(i).Item(20)
+                TextBox7.Text = dvNew_01B(i).Item(21)
+                TextBox8.Text = dvNew_01B(i).Item(22)
+                TextBox9.Text = dvNew_01B(i).Item(23)
+                TextBox10.Text = dvNew_01B(i).Item(24)
+                TextBox11.Text = dvNew_01B(i).Item(25)
+                TextBox12.Text = dvNew_01B(i).Item(26)
+                TextBox13.Text = dvNew_01B(i).Item(27)
+                TextBox14.Text = dvNew_01B(i).Item(28)
+            End If
+        Next i
+
+    End Sub
+
+    Private Sub cmdVymazJazyk_Click(sender As Object, e As EventArgs)
+        Dim cb4 As New OleDb.OleDbCommandBuilder(da_01B)
+        Dim i As Integer
+
+        Dim kratkyJazyk As String
+
+        ' An empty label means no language has been picked in either list.
+        If LabelJazyk.Text.Length = 0 Then
+            MessageBox.Show("Nebol vybraný žiaden jazyk na výmaz !", "Oznam", MessageBoxButtons.OK, MessageBoxIcon.Information)
+            Exit Sub
+        End If
+
+
+        ' In entry mode the chosen language has no stored row yet, so there is nothing to delete.
+        If ZapisOprava = "z" Then
+            MessageBox.Show("Vybraný jazyk nie je možné vymazať !", "Oznam", MessageBoxButtons.OK, MessageBoxIcon.Information)
+            Exit Sub
+        End If
+
+        If ZapisOprava = "o" Then
+            kratkyJazyk = dajSkratkuJazyka(LabelJazyk.Text)
+            ' Both branches lead to the same delete on Yes. Only the question differs, depending
+            ' on the result of jeO1O2Nulove.
+            If jeO1O2Nulove(CInt(dodajIndexDVNew01B(VyberKodsko_z.TBkodsko.Text, kratkyJazyk)), 4, 14) Then
+                If MessageBox.Show("Naozaj chcete vymazať vetu s jazykom :" & LabelJazyk.Text & " ?", "Otázka", MessageBoxButtons.YesNo, MessageBoxIcon.Question) = Windows.Forms.DialogResult.No Then
+                    Me.TextBox1.Focus()
+                    Me.TextBox1.Select(0, Me.TextBox1.Text.Length)
+                    Exit Sub
+                End If
+            Else
+                If MessageBox.Show("Veta s jazykom :" & LabelJazyk.Text & " má vyplnený 1.oddiel, napriek tomu ho chcete vymazať ?", "Otázka", MessageBoxButtons.YesNo, MessageBoxIcon.Question) = Windows.Forms.DialogResult.No Then
+                    Me.TextBox1.Focus()
+                    Me.TextBox1.Select(0, Me.TextBox1.Text.Length)
+                    Exit Sub
+                End If
+
+            End If
+
+            Dim delete As String = "delete from  sv18_01b.dbf  WHERE KODSKO = ? and JAZMZN= ?"
+
+            da_01B.SelectCommand = New OleDb.OleDbCommand(delete, con_01ab)
+            da_01B.SelectCommand.Parameters.AddWithValue("?", VyberKodsko_z.TBkodsko.Text)
+            da_01B.SelectCommand.Parameters.AddWithValue("?", kratkyJazyk)
+            con_01ab.Open()
+            da_01B.SelectCommand.ExecuteNonQuery()
+            con_01ab.Close()
+            iniDS_01B()
+
+            ' After the delete, the language moves from the correction list back to the entry
+            ' list, so it can be entered again.
+            Me.cmbJazykyOprava.Items.RemoveAt(cmbJazykyOprava.SelectedIndex)
+            cmbJazykyZapis.Items.Add(LabelJazyk.Text)
+
+            ' Only the first grid row whose first cell matches the language is removed. Exit For
+            ' ends the loop right after RemoveAt, so the shifted indexes are never read.
+            For i = 0 To DataGridView1.Rows.Count() - 1
+                If DataGridView1.Rows(i).Cells(0).Value = LabelJazyk.Text Then
+                    Try
+                        DataGridView1.Rows.RemoveAt(i)
+                    Catch ex As Exception
+                    End Try
+                    Exit For
+                End If
+            Next i
+
+            ' Columns 20 to 33 are the ones cmdCancel11_Click loads into TextBox141 to TextBox154.
+            If DataGridView1.Rows.Count = 1 AndAlso Not suNuloveHodnoty(20, 33, currentRecordIndex) Then
+                MessageBox.Show("Nie je zapísaný žiaden jazyk ale kontrolný súčet je nenulový !", "Oznam", MessageBoxButtons.OK, MessageBoxIcon.Information)
+            End If
+
+            nuluj101()
+            disabluj101()
+            LabelJazyk.Text = ""
+            Me.TextBox141.Focus()
+            Me.TextBox141.Select(0, Me.TextBox141.Text.Length)
+
+        End If
+
+    End Sub
+
+    Private Sub cmdCancel11_Click(sender As Object, e As EventArgs)
+        ' -1 means the school has no record yet. The fields are then left as typed.
+        If currentRecordIndex <> -1 Then
+            Me.TextBox141.Text = ds_01A.Tables("sv18_01A").Rows(currentRecordIndex).Item(20)
+            Me.TextBox142.Text = ds_01A.Tables("sv18_01A").Rows(currentRecordIndex).Item(21)
+            Me.TextBox143.Text = ds_01A.Tables("sv18_01A").Rows(currentRecordIndex).Item(22)
+            Me.TextBox144.Text = ds_01A.Tables("sv18_01A").Rows(currentRecordIndex).Item(23)
+            Me.TextBox145.Text = ds_01A.Tables("sv18_01A").Rows(currentRecordIndex).Item(24)
+            Me.TextBox146.Text = ds_01A.Tables("sv18_01A").Rows(currentRecordIndex).Item(25)
+            Me.TextBox147.Text = ds_01A.Tables("sv18_01A").Rows(currentRecordIndex).Item(26)
+            Me.TextBox148.Text = ds_01A.Tables("sv18_01A").Rows(currentRecordIndex).Item(27)
+            Me.TextBox149.Text = ds_01A.Tables("sv18_01A").Rows(currentRecordIndex).Item(28)
+            Me.TextBox150.Text = ds_01A.Tables("sv18_01A").Rows(currentRecordIndex).Item(29)
+            Me.TextBox151.Text = ds_01A.Tables("sv18_01A").Rows(currentRecordIndex).Item(30)
+            Me.TextBox152.Text = ds_01A.Tables("sv18_01A").Rows(currentRecordIndex).Item(31)
+            Me.TextBox153.Text = ds_01A.Tables("sv18_01A").Rows(currentRecordIndex).Item(32)
+            Me.TextBox154.Text = ds_01A.Tables("sv18_01A").Rows(currentRecordIndex).Item(33)
+        End If
+
+    End Sub
+
+    Private Sub cmdNulujKS_Click(sender As Object, e As EventArgs)
+        nuluj216()
+
+    End Sub
+
+    Public Sub nuluj216()
+        ' The number 0 is converted to the text "0".
+        Me.TextBox141.Text = 0
+        Me.TextBox142.Text = 0
+        Me.TextBox143.Text = 0
+        Me.TextBox144.Text = 0
+        Me.TextBox145.Text = 0
+        Me.TextBox146.Text = 0
+        Me.TextBox147.Text = 0
+        Me.TextBox148.Text = 0
+        Me.TextBox149.Text = 0
+        Me.TextBox150.Text = 0
+        Me.TextBox151.Text = 0
+        Me.TextBox152.Text = 0
+        Me.TextBox153.Text = 0
+        Me.TextBox154.Text = 0
+
+        mazeErroryO2()
+    End Sub
+
+    Private Sub TextBox12_TextChanged(sender As Object, e As EventArgs)
+
+    End Sub
+End Class
