@@ -223,6 +223,13 @@ Public Class sumarny
         Return False
     End Function
 
+    ' PLACEHOLDER until the issue "Sumárny výkaz: prisumujO1 and prisumujO2 are missing" writes them.
+    Sub prisumujO1()
+    End Sub
+
+    Sub prisumujO2()
+    End Sub
+
     Sub prisumujO1O2_old(poleO1O2, iOd, iDo) ' tu musim zadat ci 0100-0110 alebo 0200-0203,(
         Dim col_d_O1O2, pocetStlpcov As Integer
 
