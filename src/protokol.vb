@@ -449,7 +449,12 @@ Public Class protokol
         cesta = cesta.Remove(bodka)
         cesta &= ".rtf"
 
-        RichTextBoxEx1.SaveFile(cesta)
+        ' Mono's RTF writer spoils letters past code 255 (č, ľ, š ...), so they go as \uN? instead.
+        Dim rtf As String = RichTextBoxEx1.Rtf
+        For Each znak As Char In RichTextBoxEx1.Text
+            If AscW(znak) > 255 Then rtf = rtf.Replace("\'" & Hex(AscW(znak)), "\u" & AscW(znak) & "?")
+        Next
+        IO.File.WriteAllText(cesta, rtf)
 
     End Sub
 
@@ -770,18 +775,17 @@ Public Class protokol
         ' Fonts and counts are applied only after all text is built, because each Text += replaces
         ' the whole text and drops earlier formatting.
         Dim pismoOdsek As New Font("Arial", 12, FontStyle.Bold)
-        ' Find selects the matched phrase, and setting SelectionStart to its index keeps that
-        ' selection length, so the font covers the whole phrase.
-        RichTextBoxEx1.SelectionStart = RichTextBoxEx1.Find("Protokol zo zápisu vstupných údajov z výkazu V18-01 o jazykovej škole")
+        ' Find under Mono does not select the match, so Select marks the whole phrase for the font.
+        RichTextBoxEx1.Select(RichTextBoxEx1.Find("Protokol zo zápisu vstupných údajov z výkazu V18-01 o jazykovej škole"), 69)
         RichTextBoxEx1.SelectionFont = pismoOdsek
 
-        RichTextBoxEx1.SelectionStart = RichTextBoxEx1.Find("za :")
+        RichTextBoxEx1.Select(RichTextBoxEx1.Find("za :"), 4)
         RichTextBoxEx1.SelectionFont = pismoOdsek
 
-        RichTextBoxEx1.SelectionStart = RichTextBoxEx1.Find("VÝPIS CHYBNÝCH VÝKAZOV")
+        RichTextBoxEx1.Select(RichTextBoxEx1.Find("VÝPIS CHYBNÝCH VÝKAZOV"), 22)
         RichTextBoxEx1.SelectionFont = pismoOdsek
 
-        RichTextBoxEx1.SelectionStart = RichTextBoxEx1.Find("Výpis chýbajúcich výkazov")
+        RichTextBoxEx1.Select(RichTextBoxEx1.Find("Výpis chýbajúcich výkazov"), 25)
         RichTextBoxEx1.SelectionFont = pismoOdsek
 
         If neboladoRegistra <> 0 Then
@@ -789,31 +793,31 @@ Public Class protokol
             For j = 0 To UBound(poleChybnychVykazov)
                 ' Find returns the first match, which is the heading written at 725; the missing
                 ' list comes later and only names schools without a report.
-                RichTextBoxEx1.SelectionStart = RichTextBoxEx1.Find(poleChybnychVykazov(j))
+                RichTextBoxEx1.Select(RichTextBoxEx1.Find(poleChybnychVykazov(j)), poleChybnychVykazov(j).Length)
                 RichTextBoxEx1.SelectionFont = pismoV24
 
             Next
 
         End If
 
-        RichTextBoxEx1.SelectionStart = RichTextBoxEx1.Find("Záver :")
+        RichTextBoxEx1.Select(RichTextBoxEx1.Find("Záver :"), 7)
         RichTextBoxEx1.SelectionFont = pismoOdsek
 
         'Zadefinuje miesta v protokole, kde sa vypíšu hodnoty čísel
 
-        RichTextBoxEx1.Find("xxxx")
-        ' Each placeholder is replaced in place through the selection Find made. Example: 50
+        RichTextBoxEx1.Select(RichTextBoxEx1.Find("xxxx"), 4)
+        ' Each placeholder is replaced in place through the selection over it. Example: 50
         ' register rows, 47 reports, 40 without flags give xxxx = 50, yyyy = 47, zzzz = 40, qqqq =
         ' 7.
         RichTextBoxEx1.SelectedText = (UBound(poleKodskoLost) + 1).ToString
 
-        RichTextBoxEx1.Find("yyyy")
+        RichTextBoxEx1.Select(RichTextBoxEx1.Find("yyyy"), 4)
         RichTextBoxEx1.SelectedText = ds_protokol.Tables("sv18_01A").Rows.Count.ToString
 
-        RichTextBoxEx1.Find("zzzz")
+        RichTextBoxEx1.Select(RichTextBoxEx1.Find("zzzz"), 4)
         RichTextBoxEx1.SelectedText = pozVstup.ToString
 
-        RichTextBoxEx1.Find("qqqq")
+        RichTextBoxEx1.Select(RichTextBoxEx1.Find("qqqq"), 4)
         RichTextBoxEx1.SelectedText = neboladoRegistra.ToString
 
         RichTextBoxEx1.SelectionStart = RichTextBoxEx1.Find("Počet")
