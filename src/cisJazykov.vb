@@ -153,9 +153,12 @@ Public Class cisJazykov
             ' The primary key lets the command builder generate commands. Adding a duplicate code
             ' to the table throws ConstraintException.
             polePK(0) = dtb.Columns("KOD_POLOZ") : dtb.PrimaryKey = polePK
-            .DataSource = ds_01J.Tables.Item("jazmzn")
+            ' Unbound first and members before DataSource: under Mono a refill while bound, or
+            ' members set after DataSource, leave no row selected.
+            .DataSource = Nothing
             .DisplayMember = "citaj"
             .ValueMember = "KOD_POLOZ"
+            .DataSource = ds_01J.Tables.Item("jazmzn")
         End With
         lbJazyky.Refresh()
     End Sub
