@@ -112,8 +112,10 @@ Public Class VyberKodsko_z
             Exit Sub
         Else
             e.Cancel = False
-            ' This raises CBKodsko_z_SelectedIndexChanged only when the index actually changes;
-            ' that handler filters dvNew_01A and dvNew_01B and sets currentRecordIndex.
+            ' Through -1 the index always changes, so CBKodsko_z_SelectedIndexChanged runs also for
+            ' the school already selected: it filters dvNew_01A and dvNew_01B, sets
+            ' currentRecordIndex and loads samsko and kodskom of an existing report.
+            CBKodsko_z.SelectedIndex = -1
             CBKodsko_z.SelectedIndex = indexKOD0
             Dim forDisplay0 As String
             forDisplay0 = CType(CBKodsko_z.SelectedItem, DataRowView)("kodsko") '<zrejme netreba
@@ -135,8 +137,6 @@ Public Class VyberKodsko_z
         End If
 
         ' Reached only when the code was found, because the error branch exits first.
-        TBSamsko.Text = "0"
-        TBKodskoPrid.Text = ""
         TBSamsko.Focus()
         ErrorProvider1.SetError(TBkodsko, Nothing)
     End Sub

@@ -543,9 +543,9 @@ Public Class protokol
 
         Dim poleKodskoLost() As String
 
-        ' Built from the selection font before the text is reset, so the underline keeps the face
-        ' and size the control had then.
-        Dim pismoV24 As New Font(RichTextBoxEx1.SelectionFont, FontStyle.Underline)
+        ' Built from the control's font before the text is reset, so the underline keeps the face
+        ' and size the control had then (Mono's SelectionFont throws on a box never selected in).
+        Dim pismoV24 As New Font(RichTextBoxEx1.Font, FontStyle.Underline)
 
         Dim pismoVystup As New Font("Arial", 8, FontStyle.Regular)
 
