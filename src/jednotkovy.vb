@@ -682,6 +682,13 @@ Public Class jednotkovy
         refreshAll()
         Me.Close()
     End Sub
+    ''' <summary>
+    ''' Mono validates every control when a form closes, so the empty or unknown code in TBkodsko
+    ''' would cancel Naspäť and the window's close box. Closing never depends on the code.
+    ''' </summary>
+    Private Sub jednotkovy_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
+        e.Cancel = False
+    End Sub
     Private Sub refreshAll()
         TBFormaz.Text = ""
         TBIcrkoko.Text = ""

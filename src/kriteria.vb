@@ -62,9 +62,10 @@ Public Class kriteria
         Me.DataGridView1.ColumnHeadersDefaultCellStyle.BackColor = Color.Black
         Me.DataGridView1.RowHeadersDefaultCellStyle.BackColor = Color.Black
 
-        Using ColumnFont As New Font(DataGridView1.DefaultCellStyle.Font.FontFamily, 9, FontStyle.Bold)
-            DataGridView1.Columns(3).DefaultCellStyle.Font = ColumnFont
-        End Using
+        ' The grid keeps painting with this font, so it is not disposed (Mono paints with the GDI+
+        ' font itself and fails on a disposed one).
+        Dim ColumnFont As New Font(DataGridView1.DefaultCellStyle.Font.FontFamily, 9, FontStyle.Bold)
+        DataGridView1.Columns(3).DefaultCellStyle.Font = ColumnFont
         With Me.clbVsetko
             .DataSource = ds_01ABJ.Tables("zriadz")
             .DisplayMember = "citaj"

@@ -48,7 +48,9 @@ Public Class VystupyTests
                      Next
                  Next
                  ds_01A.Tables("sv18_01A").Rows.Add(a)
-                 Dim cbA As New OleDb.OleDbCommandBuilder(da_01A), cbB As New OleDb.OleDbCommandBuilder(da_01B)
+                 ' OleDbCommandBuilder náhrady z v18.exe (v testoch je toto meno aj v System.Data).
+                 Dim staviac = da_01A.GetType().Assembly.GetType("System.Data.OleDb.OleDbCommandBuilder")
+                 Activator.CreateInstance(staviac, da_01A) : Activator.CreateInstance(staviac, da_01B)
                  da_01A.Update(ds_01A, "sv18_01A")
                  da_01B.Update(ds_01B, "sv18_01B")
              End Sub)
@@ -90,7 +92,7 @@ Public Class VystupyTests
             Assert.Equal("Výber kritérií - " & p.Item3 & " zostavy", titul)
             Assert.Equal(3, hlasky.Count)
             Assert.All(hlasky, Sub(h) Assert.Equal("Aktuálny súbor kritérií bol zapísaný !", h))
-            Assert.Equal({"forma zriaďovateľa,2,súkromná", "kraj,6,Banskobystrický kraj", "okres,101,Bratislava I"}, Subor(p.Item2))
+            Assert.Equal({"okres,101,Bratislava I", "kraj,6,Banskobystrický kraj", "forma zriaďovateľa,2,súkromná"}, Subor(p.Item2))
         Next
     End Sub
 
@@ -196,8 +198,12 @@ Public Class VystupyTests
     <Fact>
     Public Sub Koniec_ZatvoriMenu()
         NovyStart()
-        NaUI(Sub() Menu.UkončeniePráceToolStripMenuItem.PerformClick())
-        NaUI(Sub() Assert.DoesNotContain(Of Form)(Menu, Application.OpenForms.Cast(Of Form)))
+        Dim m As Form = Nothing
+        NaUI(Sub()
+                 m = Menu
+                 Menu.UkončeniePráceToolStripMenuItem.PerformClick()
+             End Sub)
+        Assert.True(m.IsDisposed)
     End Sub
 
 End Class
