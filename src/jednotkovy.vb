@@ -141,6 +141,8 @@ Public Class jednotkovy
             End If
             Console.WriteLine("KUKUKUK")
             dv_01A.RowFilter = "kodsko='" & TBkodsko.Text & "'"
+            ' A report by code lists no criteria, whatever an earlier report by criteria left here.
+            retKriteria = ""
             Console.WriteLine("KUKUKUK")
         Else
             where = urobWhere()

@@ -10,14 +10,22 @@ Public Class VystupyTests
         End Get
     End Property
 
+    Private Shared ReadOnly nahlady As New HashSet(Of Form)
+
     ''' <summary>
-    ''' Spustí položku ponuky. Náhľad tlače zatvorí; iné modálne okno dostane naOkne cez BeginInvoke,
-    ''' mimo časovača, aby aj okná správ, ktoré potom otvorí, dostali odpoveď.
+    ''' Spustí položku ponuky. Náhľad tlače zatvorí (aj keď sa ten istý otvorí znova, ktorý SOdpovedami
+    ''' vidí len raz); iné modálne okno dostane naOkne cez BeginInvoke, mimo časovača, aby aj okná
+    ''' správ, ktoré potom otvorí, dostali odpoveď.
     ''' </summary>
     Private Function Spusti(polozka As ToolStripMenuItem, odpovede As DialogResult(), naOkne As Action(Of Form)) As List(Of String)
         Return SOdpovedami(Sub() polozka.PerformClick(), odpovede,
                            Sub(f)
-                               If TypeOf f Is PrintPreviewDialog Then f.Close() Else f.BeginInvoke(Sub() naOkne(f))
+                               If Not TypeOf f Is PrintPreviewDialog Then
+                                   f.BeginInvoke(Sub() naOkne(f))
+                                   Return
+                               End If
+                               If nahlady.Add(f) Then AddHandler f.VisibleChanged, Sub() If f.Visible Then f.BeginInvoke(Sub() f.Close())
+                               f.Close()
                            End Sub)
     End Function
 
@@ -124,6 +132,7 @@ Public Class VystupyTests
         Dim text As String = Nothing
         Spusti(Menu.PodľaKODSKOToolStripMenuItem, {}, Sub(f)
                                                           Dim j = DirectCast(f, jednotkovy)
+                                                          j.rbPodlaKodu.Checked = True
                                                           j.TBkodsko.Focus() : j.TBkodsko.Text = "017050002" : j.cmdUrobZostavu.Focus()
                                                           j.cmdUrobZostavu.PerformClick()
                                                           text = j.RichTextBoxEx1.Text
@@ -131,17 +140,17 @@ Public Class VystupyTests
                                                       End Sub)
         Assert.Contains("NÁZOV  :Jazyková škola pri Gymnáziu Jura Hronca", text)
         Assert.Contains("PRIDRUŽENÁ k (názov a adresa školy) :Gymnázium Jura Hronca, Bratislava, Novohradská 3, 821 09", text)
-        Assert.Contains("│Angličtina                     │  0100 │        1│       10│        4│", text)
-        Assert.DoesNotContain("Zoznam kritérií", text)
+        Assert.Contains("│anglický jazyk                 │  0100 │        1│       10│        4│", text)
     End Sub
 
     <Fact>
-    Public Sub Jednotkovy_OdmietneSkoluBezVykazuAPrazdneKriteria()
+    Public Sub Jednotkovy_OdmietneSkoluBezVykazuAPrazdneKriteria_PodlaKriterii()
         NovyStart()
         DveSkoly()
-        Dim chyba As String = Nothing, text As String = Nothing
+        Dim chyba As String = Nothing, text As String = Nothing, kod As String = Nothing
         Dim hlasky = Spusti(Menu.PodľaKODSKOToolStripMenuItem, {}, Sub(f)
                                                                        Dim j = DirectCast(f, jednotkovy)
+                                                                       j.rbPodlaKodu.Checked = True
                                                                        j.TBkodsko.Focus() : j.TBkodsko.Text = "017050003" : j.cmdUrobZostavu.Focus()
                                                                        chyba = j.ErrorProvider1.GetError(j.TBkodsko)
                                                                        j.cmdUrobZostavu.PerformClick()
@@ -152,6 +161,10 @@ Public Class VystupyTests
                                                                        File.WriteAllLines(Path.Combine(Adresar, "kriteria_j.txt"), {"kraj,1,Bratislavský kraj", "prevádzkár,3,Samosprávny kraj"})
                                                                        j.cmdUrobZostavu.PerformClick()
                                                                        text = j.RichTextBoxEx1.Text
+                                                                       j.rbPodlaKodu.Checked = True
+                                                                       j.TBkodsko.Focus() : j.TBkodsko.Text = "017050001" : j.cmdUrobZostavu.Focus()
+                                                                       j.cmdUrobZostavu.PerformClick()
+                                                                       kod = j.RichTextBoxEx1.Text
                                                                        j.cmdNaspat.PerformClick()
                                                                    End Sub)
         Assert.Equal("Kód školy sa nenašiel v číselníku", chyba)
@@ -160,6 +173,8 @@ Public Class VystupyTests
         Assert.Contains("NÁZOV  :Jazyková škola pri Gymnáziu Jura Hronca", text)
         Assert.DoesNotContain("Štátna jazyková škola", text)
         Assert.Contains("kraj - 1(Bratislavský kraj)", text)
+        Assert.Contains("NÁZOV  :Štátna jazyková škola", kod)
+        Assert.DoesNotContain("Zoznam kritérií", kod)
     End Sub
 
     <Fact>
@@ -176,7 +191,7 @@ Public Class VystupyTests
         Assert.Equal({"Súbor kritérií je prázdny, analytický výkaz bude pre všetky školy ?"}, hlasky)
         Assert.Contains("Počet škôl celkom       :2", text)
         Assert.Contains("Počet pridružených škôl :1", text)
-        Assert.Contains("│Angličtina                     │               4│                    38│                     9│", text)
+        Assert.Contains("│anglický jazyk                 │               4│                    38│                     9│", text)
         Assert.Contains("│Spolu počet                    │               5│                    50│                     9│", text)
     End Sub
 
