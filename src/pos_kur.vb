@@ -14,7 +14,7 @@ Public Class pos_kur
     Dim dv_01A As New DataView
     Dim dv_01J As New DataView
     Dim sumarA(,) As String
-    Dim kraje(8) As String
+    Dim kraje(9) As String
 
     Private Sub cmdNahlad_Click(sender As Object, e As EventArgs) Handles cmdNahlad.Click
         Try
@@ -51,9 +51,11 @@ Public Class pos_kur
         kraje(3) = "Trenčín"
         kraje(4) = "Nitra"
         kraje(5) = "Žilina"
-        kraje(6) = "Prešov"
-        kraje(7) = "Košice"
-        kraje(8) = "Zahraničie"
+        ' Kraj 6 is Banská Bystrica, as in the register's okres codes and the kriteria list.
+        kraje(6) = "Banská Bystrica"
+        kraje(7) = "Prešov"
+        kraje(8) = "Košice"
+        kraje(9) = "Zahraničie"
         Dim celkom As Integer = dv_01A.Count
         Console.WriteLine(celkom.ToString)
         Console.WriteLine(dv_01A.Table.TableName)
@@ -81,7 +83,7 @@ Public Class pos_kur
             ' the second dimension. Index 0 to 4 are name, courses, students, independent schools
             ' and all schools.
             ReDim Preserve sumarA(4, iRow)
-            ' The kraj field must be 0 to 8 to index kraje, otherwise an IndexOutOfRangeException
+            ' The kraj field must be 0 to 9 to index kraje, otherwise an IndexOutOfRangeException
             ' is thrown.
             sumarA(0, iRow) = "Kraj " + kraje(dv_01A(iRow)("kraj"))
             sumarA(1, iRow) = a1

@@ -199,6 +199,7 @@ Public Class VystupyTests
     Public Sub PosKur_PodlaKrajov()
         NovyStart()
         DveSkoly()
+        Vykaz("017050007", "1", "", "FR P0100_02=1 P0100_03=7")
         Dim text As String = Nothing
         Spusti(Menu.NovýVýkazToolStripMenuItem, {}, Sub(f)
                                                         Dim p = DirectCast(f, pos_kur)
@@ -206,8 +207,10 @@ Public Class VystupyTests
                                                         text = p.RichTextBoxEx1.Text
                                                         p.cmdNaspat.PerformClick()
                                                     End Sub)
+        File.WriteAllText("/tmp/i10b/pk.txt", text) 'LADENIE
         Assert.Contains("│Kraj Bratislava                │               5│                    50│", text)
-        Assert.Contains("│Slovensko                      │               5│                    50│", text)
+        Assert.Contains("│Kraj Banská Bystrica           │               1│                     7│", text)
+        Assert.Contains("│Slovensko                      │               6│                    57│", text)
     End Sub
 
     <Fact>
