@@ -18,7 +18,7 @@ Partial Public Class Odd2
     Friend WithEvents TextBox143 As System.Windows.Forms.TextBox
     Friend WithEvents TextBox142 As System.Windows.Forms.TextBox
 
-    Private Sub cmdZapisKS_Click(sender As Object, e As EventArgs)
+    Private Sub cmdZapisKS_Click(sender As Object, e As EventArgs) Handles cmdZapisKS.Click
         Dim pretoze As Boolean = False
         Dim ukoncobkonal As Boolean = False
         Dim cb1 As New OleDb.OleDbCommandBuilder(da_01A)
@@ -147,11 +147,14 @@ Partial Public Class Odd2
         MessageBox.Show("Kontrolný súčet oddielu II. bol zapísaný !", "Oznam", MessageBoxButtons.OK, MessageBoxIcon.Information)
     End Sub
 
-    Private Sub cmdKontrolaKS_Click(sender As Object, e As EventArgs)
+    Private Sub cmdKontrolaKS_Click(sender As Object, e As EventArgs) Handles cmdKontrolaKS.Click
         KontrolaPriebZaverKS()
     End Sub
 
-    Private Sub cmbJazykyOprava_SelectedIndexChanged(sender As Object, e As EventArgs)
+    Private Sub cmbJazykyOprava_SelectedIndexChanged(sender As Object, e As EventArgs) Handles cmbJazykyOprava.SelectedIndexChanged
+        ' Items.RemoveAt of the selected language (cmdVymazJazyk_Click) raises this with no
+        ' selection under Mono; the label must keep the language then.
+        If cmbJazykyOprava.SelectedIndex = -1 Then Exit Sub
         ' "o" marks correction of a stored language. cmdVymazJazyk_Click allows deleting only in
         ' this mode.
         ZapisOprava = "o"
@@ -171,7 +174,9 @@ Partial Public Class Odd2
 
     End Sub
 
-    Private Sub cmbJazykyZapis_SelectedIndexChanged1(sender As Object, e As EventArgs)
+    Private Sub cmbJazykyZapis_SelectedIndexChanged1(sender As Object, e As EventArgs) Handles cmbJazykyZapis.SelectedIndexChanged
+        ' Likewise for zapisJazykO2's Items.RemoveAt of the saved language.
+        If cmbJazykyZapis.SelectedIndex = -1 Then Exit Sub
         ' "z" marks entry of a new language. The fields are zeroed instead of loaded from a row.
         ZapisOprava = "z"
 
@@ -214,7 +219,7 @@ Partial Public Class Odd2
 
     End Sub
 
-    Private Sub cmdVymazJazyk_Click(sender As Object, e As EventArgs)
+    Private Sub cmdVymazJazyk_Click(sender As Object, e As EventArgs) Handles cmdVymazJazyk.Click
         Dim cb4 As New OleDb.OleDbCommandBuilder(da_01B)
         Dim i As Integer
 
@@ -294,7 +299,7 @@ Partial Public Class Odd2
 
     End Sub
 
-    Private Sub cmdCancel11_Click(sender As Object, e As EventArgs)
+    Private Sub cmdCancel11_Click(sender As Object, e As EventArgs) Handles cmdCancel11.Click
         ' -1 means the school has no record yet. The fields are then left as typed.
         If currentRecordIndex <> -1 Then
             Me.TextBox141.Text = ds_01A.Tables("sv18_01A").Rows(currentRecordIndex).Item(20)
@@ -315,7 +320,7 @@ Partial Public Class Odd2
 
     End Sub
 
-    Private Sub cmdNulujKS_Click(sender As Object, e As EventArgs)
+    Private Sub cmdNulujKS_Click(sender As Object, e As EventArgs) Handles cmdNulujKS.Click
         nuluj216()
 
     End Sub
@@ -340,7 +345,140 @@ Partial Public Class Odd2
         mazeErroryO2()
     End Sub
 
-    Private Sub TextBox12_TextChanged(sender As Object, e As EventArgs)
+    Private Sub TextBox12_TextChanged(sender As Object, e As EventArgs) Handles TextBox12.TextChanged
 
+    End Sub
+
+    Private Sub Odd2_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+        Dim i, j As Integer
+        Dim riadok(15) As Object
+
+        lblSkola.Text = VyberKodsko_z.lblSkola.Text
+        ' naplnComboJazyky leaves the correction arrays as they were when no language of this
+        ' school has section II values, so they start empty here.
+        ReDim PoleJazykovComboOprava(0)
+        ReDim poleJazykovSkratky_oprava(0)
+        naplnComboJazyky(15, 28)
+        cmbJazykyZapis.Items.Clear()
+        cmbJazykyZapis.Items.AddRange(PoleJazykovComboZapis)
+        cmbJazykyOprava.Items.Clear()
+        For i = 0 To UBound(PoleJazykovComboOprava)
+            If PoleJazykovComboOprava(i) <> "" Then cmbJazykyOprava.Items.Add(PoleJazykovComboOprava(i))
+        Next
+        cmbJazykyZapis.Enabled = False
+        cmbJazykyOprava.Enabled = False
+
+        '*** do gridu jazyky so zapisanym 2.oddielom, stlpce 15 az 28
+        DataGridView1.Rows.Clear()
+        For i = 0 To dvNew_01B.Count - 1
+            If Not jeO1O2Nulove(i, 15, 28) Then
+                riadok(0) = dajTextJazyka(dvNew_01B(i)("JAZMZN"))
+                riadok(1) = "0" & (101 + i).ToString()
+                For j = 0 To 13
+                    riadok(2 + j) = dvNew_01B(i)(15 + j)
+                Next
+                DataGridView1.Rows.Add(riadok)
+            End If
+        Next
+
+        ZapisOprava = ""
+        LabelJazyk.Text = ""
+        nuluj101()
+        disabluj101()
+        ' Zeros, then the stored control sum when the school has its sv18_01A row.
+        nuluj216()
+        cmdCancel11_Click(sender, e)
+        TextBox141.Focus()
+    End Sub
+
+    ''' <summary>
+    ''' TextBox1 to TextBox14, the language row P0200_02 to P0200_15.
+    ''' </summary>
+    Private Function riadok0200() As TextBox()
+        Return New TextBox() {TextBox1, TextBox2, TextBox3, TextBox4, TextBox5, TextBox6, TextBox7, _
+                              TextBox8, TextBox9, TextBox10, TextBox11, TextBox12, TextBox13, TextBox14}
+    End Function
+
+    Public Sub nuluj101()
+        For Each tb As TextBox In riadok0200()
+            tb.Text = "0"
+        Next
+    End Sub
+
+    Public Sub enabluj101()
+        For Each tb As TextBox In riadok0200()
+            tb.Enabled = True
+        Next
+    End Sub
+
+    Public Sub disabluj101()
+        For Each tb As TextBox In riadok0200()
+            tb.Enabled = False
+        Next
+    End Sub
+
+    Public Sub mazeErroryO2()
+        ErrorProvider1.Clear()
+        ErrorProvider2.Clear()
+    End Sub
+
+    Function suNuloveTB() As Boolean
+        For Each tb As TextBox In riadok0200()
+            If Val(tb.Text) <> 0 Then Return False
+        Next
+        Return True
+    End Function
+
+    ''' <summary>
+    ''' Rows 0 to 13 hold the language row and 14 to 27 the control sum row, each box at its
+    ''' TabIndex minus 59, with "t" in column 1 where s2 &gt; s3, s4 &gt; s5 ... s14 &gt; s15.
+    ''' </summary>
+    Function kontrolujOdd2() As Object
+        Dim i As Integer
+        Dim stStr(41, 1) As String
+        For i = 0 To 41
+            stStr(i, 1) = "f"
+        Next
+        For Each con As Control In Me.Controls
+            If TypeOf con Is TextBox Then
+                stStr(con.TabIndex - 59, 0) = con.Text
+            End If
+        Next
+        kontrolujRiadokOdd2(0, stStr)
+        kontrolujRiadokOdd2(14, stStr)
+        Return stStr
+    End Function
+
+    ''' <summary>
+    ''' As kontrolujOdd2, and rows 28 to 41 get "t" where the sum of a grid column differs from
+    ''' the control sum value of that column.
+    ''' </summary>
+    Function kontrolujKS2() As Object
+        Dim i, j As Integer
+        Dim suPol As Double
+        Dim stStr(,) As String = kontrolujOdd2()
+
+        For i = 0 To 13
+            suPol = 0
+            For j = 0 To DataGridView1.Rows.Count - 1
+                ' The new-row line has empty cells, which Val takes as 0.
+                suPol += Val(DataGridView1.Rows(j).Cells(2 + i).Value)
+            Next
+            If suPol <> Val(stStr(14 + i, 0)) Then
+                stStr(28 + i, 1) = "t"
+            End If
+        Next
+        Return stStr
+    End Function
+
+    ''' <summary>
+    ''' Flags the first box of each pair from indexOd where it is bigger than the second.
+    ''' </summary>
+    Sub kontrolujRiadokOdd2(indexOd As Integer, strArr As String(,))
+        For i As Integer = indexOd To indexOd + 12 Step 2
+            If Val(strArr(i, 0)) > Val(strArr(i + 1, 0)) Then
+                strArr(i, 1) = "t"
+            End If
+        Next
     End Sub
 End Class

@@ -302,11 +302,11 @@ Partial Public Class Odd2
         TextBox1.Select(0, TextBox1.Text.Length)
     End Sub
 
-    Private Sub cmdKontrola_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub cmdKontrola_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdKontrola.Click
         KontrolaPriebZaver()
     End Sub
 
-    Private Sub cmdZapis_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub cmdZapis_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdZapis.Click
         Dim ctl As Control
         Dim Chyba, jeChyba As Boolean
         Dim cmbuilder_01A As OleDbCommandBuilder = New OleDbCommandBuilder(da_01A)
@@ -364,7 +364,7 @@ Partial Public Class Odd2
         mazeErroryO2()
     End Sub
 
-    Private Sub cmdCancel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub cmdCancel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdCancel.Click
         If currentRecordIndex <> -1 Then
             Dim su_nule_KS2 As Boolean = suNuloveHodnoty(20, 33, currentRecordIndex)
             ' Control sum and languages must be both filled or both empty before the form can
@@ -537,24 +537,24 @@ Partial Public Class Odd2
 
     End Sub
 
-    Private Sub cmdCancel1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub cmdCancel1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdCancel1.Click
         nuluj101()
 
     End Sub
 
-    Private Sub cmdJazykyZapis_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub cmdJazykyZapis_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdJazykyZapis.Click
         cmbJazykyZapis.Enabled = True
         cmbJazykyZapis.Focus()
         cmbJazykyZapis.Select(0, cmbJazykyZapis.Text.Length)
     End Sub
 
-    Private Sub cmdJazykyOprava_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub cmdJazykyOprava_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdJazykyOprava.Click
         cmbJazykyOprava.Enabled = True
         cmbJazykyOprava.Focus()
         cmbJazykyOprava.Select(0, cmbJazykyOprava.Text.Length)
     End Sub
 
-    Private Sub TextBox1_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub TextBox1_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles TextBox1.KeyPress
 
         ' Enter moves on like Tab, in TabIndex order, the same order the error checks use to find
         ' fields.
@@ -563,151 +563,151 @@ Partial Public Class Odd2
         End If
     End Sub
 
-    Private Sub TextBox2_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub TextBox2_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles TextBox2.KeyPress
         If e.KeyChar = Convert.ToChar(13) Then
             SendKeys.Send("{TAB}")
         End If
     End Sub
 
-    Private Sub TextBox3_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub TextBox3_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles TextBox3.KeyPress
         If e.KeyChar = Convert.ToChar(13) Then
             SendKeys.Send("{TAB}")
         End If
     End Sub
 
-    Private Sub TextBox4_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub TextBox4_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles TextBox4.KeyPress
         If e.KeyChar = Convert.ToChar(13) Then
             SendKeys.Send("{TAB}")
         End If
     End Sub
 
-    Private Sub TextBox5_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub TextBox5_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles TextBox5.KeyPress
         If e.KeyChar = Convert.ToChar(13) Then
             SendKeys.Send("{TAB}")
         End If
     End Sub
 
-    Private Sub TextBox6_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub TextBox6_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles TextBox6.KeyPress
         If e.KeyChar = Convert.ToChar(13) Then
             SendKeys.Send("{TAB}")
         End If
     End Sub
 
-    Private Sub TextBox7_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub TextBox7_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles TextBox7.KeyPress
         If e.KeyChar = Convert.ToChar(13) Then
             SendKeys.Send("{TAB}")
         End If
     End Sub
 
-    Private Sub TextBox8_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub TextBox8_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles TextBox8.KeyPress
         If e.KeyChar = Convert.ToChar(13) Then
             SendKeys.Send("{TAB}")
         End If
     End Sub
 
-    Private Sub TextBox9_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub TextBox9_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles TextBox9.KeyPress
         If e.KeyChar = Convert.ToChar(13) Then
             SendKeys.Send("{TAB}")
         End If
     End Sub
 
-    Private Sub TextBox10_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub TextBox10_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles TextBox10.KeyPress
         If e.KeyChar = Convert.ToChar(13) Then
             SendKeys.Send("{TAB}")
         End If
     End Sub
 
-    Private Sub TextBox11_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub TextBox11_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles TextBox11.KeyPress
         If e.KeyChar = Convert.ToChar(13) Then
             SendKeys.Send("{TAB}")
         End If
     End Sub
 
-    Private Sub TextBox12_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub TextBox12_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles TextBox12.KeyPress
         If e.KeyChar = Convert.ToChar(13) Then
             SendKeys.Send("{TAB}")
         End If
     End Sub
 
-    Private Sub TextBox13_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub TextBox13_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles TextBox13.KeyPress
         If e.KeyChar = Convert.ToChar(13) Then
             SendKeys.Send("{TAB}")
         End If
     End Sub
 
-    Private Sub TextBox14_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub TextBox14_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles TextBox14.KeyPress
         If e.KeyChar = Convert.ToChar(13) Then
             SendKeys.Send("{TAB}")
         End If
     End Sub
 
-    Private Sub TextBox141_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub TextBox141_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles TextBox141.KeyPress
         If e.KeyChar = Convert.ToChar(13) Then
             SendKeys.Send("{TAB}")
         End If
     End Sub
 
-    Private Sub TextBox142_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub TextBox142_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles TextBox142.KeyPress
         If e.KeyChar = Convert.ToChar(13) Then
             SendKeys.Send("{TAB}")
         End If
     End Sub
 
-    Private Sub TextBox143_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub TextBox143_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles TextBox143.KeyPress
         If e.KeyChar = Convert.ToChar(13) Then
             SendKeys.Send("{TAB}")
         End If
     End Sub
 
-    Private Sub TextBox144_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub TextBox144_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles TextBox144.KeyPress
         If e.KeyChar = Convert.ToChar(13) Then
             SendKeys.Send("{TAB}")
         End If
     End Sub
 
-    Private Sub TextBox145_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub TextBox145_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles TextBox145.KeyPress
         If e.KeyChar = Convert.ToChar(13) Then
             SendKeys.Send("{TAB}")
         End If
     End Sub
 
-    Private Sub TextBox146_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub TextBox146_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles TextBox146.KeyPress
         If e.KeyChar = Convert.ToChar(13) Then
             SendKeys.Send("{TAB}")
         End If
     End Sub
 
-    Private Sub TextBox147_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub TextBox147_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles TextBox147.KeyPress
         If e.KeyChar = Convert.ToChar(13) Then
             SendKeys.Send("{TAB}")
         End If
     End Sub
 
-    Private Sub TextBox148_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub TextBox148_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles TextBox148.KeyPress
         If e.KeyChar = Convert.ToChar(13) Then
             SendKeys.Send("{TAB}")
         End If
     End Sub
 
-    Private Sub TextBox149_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub TextBox149_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles TextBox149.KeyPress
         If e.KeyChar = Convert.ToChar(13) Then
             SendKeys.Send("{TAB}")
         End If
     End Sub
 
-    Private Sub TextBox150_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub TextBox150_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles TextBox150.KeyPress
         If e.KeyChar = Convert.ToChar(13) Then
             SendKeys.Send("{TAB}")
         End If
     End Sub
 
-    Private Sub TextBox151_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub TextBox151_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles TextBox151.KeyPress
         If e.KeyChar = Convert.ToChar(13) Then
             SendKeys.Send("{TAB}")
         End If
     End Sub
 
-    Private Sub TextBox152_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub TextBox152_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles TextBox152.KeyPress
         If e.KeyChar = Convert.ToChar(13) Then
             SendKeys.Send("{TAB}")
         End If
