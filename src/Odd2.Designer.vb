@@ -421,113 +421,113 @@ Partial Class Odd2
         '
         'TextBox1
         '
-        Me.TextBox1.Location = New System.Drawing.Point(228, 142)
+        Me.TextBox1.Location = New System.Drawing.Point(226, 142)
         Me.TextBox1.Name = "TextBox1"
-        Me.TextBox1.Size = New System.Drawing.Size(49, 21)
+        Me.TextBox1.Size = New System.Drawing.Size(37, 21)
         Me.TextBox1.TabIndex = 59
         Me.TextBox1.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
         '
         'TextBox2
         '
-        Me.TextBox2.Location = New System.Drawing.Point(283, 142)
+        Me.TextBox2.Location = New System.Drawing.Point(281, 142)
         Me.TextBox2.Name = "TextBox2"
-        Me.TextBox2.Size = New System.Drawing.Size(49, 21)
+        Me.TextBox2.Size = New System.Drawing.Size(37, 21)
         Me.TextBox2.TabIndex = 60
         Me.TextBox2.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
         '
         'TextBox3
         '
-        Me.TextBox3.Location = New System.Drawing.Point(338, 142)
+        Me.TextBox3.Location = New System.Drawing.Point(336, 142)
         Me.TextBox3.Name = "TextBox3"
-        Me.TextBox3.Size = New System.Drawing.Size(49, 21)
+        Me.TextBox3.Size = New System.Drawing.Size(37, 21)
         Me.TextBox3.TabIndex = 61
         Me.TextBox3.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
         '
         'TextBox4
         '
-        Me.TextBox4.Location = New System.Drawing.Point(393, 142)
+        Me.TextBox4.Location = New System.Drawing.Point(391, 142)
         Me.TextBox4.Name = "TextBox4"
-        Me.TextBox4.Size = New System.Drawing.Size(49, 21)
+        Me.TextBox4.Size = New System.Drawing.Size(37, 21)
         Me.TextBox4.TabIndex = 62
         Me.TextBox4.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
         '
         'TextBox5
         '
-        Me.TextBox5.Location = New System.Drawing.Point(448, 142)
+        Me.TextBox5.Location = New System.Drawing.Point(446, 142)
         Me.TextBox5.Name = "TextBox5"
-        Me.TextBox5.Size = New System.Drawing.Size(49, 21)
+        Me.TextBox5.Size = New System.Drawing.Size(37, 21)
         Me.TextBox5.TabIndex = 63
         Me.TextBox5.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
         '
         'TextBox6
         '
-        Me.TextBox6.Location = New System.Drawing.Point(503, 142)
+        Me.TextBox6.Location = New System.Drawing.Point(501, 142)
         Me.TextBox6.Name = "TextBox6"
-        Me.TextBox6.Size = New System.Drawing.Size(49, 21)
+        Me.TextBox6.Size = New System.Drawing.Size(37, 21)
         Me.TextBox6.TabIndex = 64
         Me.TextBox6.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
         '
         'TextBox7
         '
-        Me.TextBox7.Location = New System.Drawing.Point(558, 142)
+        Me.TextBox7.Location = New System.Drawing.Point(556, 142)
         Me.TextBox7.Name = "TextBox7"
-        Me.TextBox7.Size = New System.Drawing.Size(49, 21)
+        Me.TextBox7.Size = New System.Drawing.Size(37, 21)
         Me.TextBox7.TabIndex = 65
         Me.TextBox7.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
         '
         'TextBox8
         '
-        Me.TextBox8.Location = New System.Drawing.Point(613, 142)
+        Me.TextBox8.Location = New System.Drawing.Point(611, 142)
         Me.TextBox8.Name = "TextBox8"
-        Me.TextBox8.Size = New System.Drawing.Size(49, 21)
+        Me.TextBox8.Size = New System.Drawing.Size(37, 21)
         Me.TextBox8.TabIndex = 66
         Me.TextBox8.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
         '
         'TextBox9
         '
-        Me.TextBox9.Location = New System.Drawing.Point(668, 142)
+        Me.TextBox9.Location = New System.Drawing.Point(666, 142)
         Me.TextBox9.Name = "TextBox9"
-        Me.TextBox9.Size = New System.Drawing.Size(49, 21)
+        Me.TextBox9.Size = New System.Drawing.Size(37, 21)
         Me.TextBox9.TabIndex = 67
         Me.TextBox9.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
         '
         'TextBox10
         '
-        Me.TextBox10.Location = New System.Drawing.Point(723, 142)
+        Me.TextBox10.Location = New System.Drawing.Point(721, 142)
         Me.TextBox10.Name = "TextBox10"
-        Me.TextBox10.Size = New System.Drawing.Size(49, 21)
+        Me.TextBox10.Size = New System.Drawing.Size(37, 21)
         Me.TextBox10.TabIndex = 68
         Me.TextBox10.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
         '
         'TextBox11
         '
-        Me.TextBox11.Location = New System.Drawing.Point(778, 142)
+        Me.TextBox11.Location = New System.Drawing.Point(776, 142)
         Me.TextBox11.Name = "TextBox11"
-        Me.TextBox11.Size = New System.Drawing.Size(49, 21)
+        Me.TextBox11.Size = New System.Drawing.Size(37, 21)
         Me.TextBox11.TabIndex = 69
         Me.TextBox11.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
         '
         'TextBox12
         '
-        Me.TextBox12.Location = New System.Drawing.Point(833, 142)
+        Me.TextBox12.Location = New System.Drawing.Point(831, 142)
         Me.TextBox12.Name = "TextBox12"
-        Me.TextBox12.Size = New System.Drawing.Size(49, 21)
+        Me.TextBox12.Size = New System.Drawing.Size(37, 21)
         Me.TextBox12.TabIndex = 70
         Me.TextBox12.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
         '
         'TextBox13
         '
-        Me.TextBox13.Location = New System.Drawing.Point(888, 142)
+        Me.TextBox13.Location = New System.Drawing.Point(886, 142)
         Me.TextBox13.Name = "TextBox13"
-        Me.TextBox13.Size = New System.Drawing.Size(49, 21)
+        Me.TextBox13.Size = New System.Drawing.Size(37, 21)
         Me.TextBox13.TabIndex = 71
         Me.TextBox13.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
         '
         'TextBox14
         '
-        Me.TextBox14.Location = New System.Drawing.Point(943, 142)
+        Me.TextBox14.Location = New System.Drawing.Point(941, 142)
         Me.TextBox14.Name = "TextBox14"
-        Me.TextBox14.Size = New System.Drawing.Size(49, 21)
+        Me.TextBox14.Size = New System.Drawing.Size(37, 21)
         Me.TextBox14.TabIndex = 72
         Me.TextBox14.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
         '
@@ -748,126 +748,126 @@ Partial Class Odd2
         '
         'Label28
         '
-        Me.Label28.Location = New System.Drawing.Point(225, 442)
+        Me.Label28.Location = New System.Drawing.Point(226, 442)
         Me.Label28.Name = "Label28"
-        Me.Label28.Size = New System.Drawing.Size(55, 18)
+        Me.Label28.Size = New System.Drawing.Size(37, 18)
         Me.Label28.TabIndex = 234
         Me.Label28.Text = "s2"
         Me.Label28.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
         '
         'Label29
         '
-        Me.Label29.Location = New System.Drawing.Point(280, 442)
+        Me.Label29.Location = New System.Drawing.Point(281, 442)
         Me.Label29.Name = "Label29"
-        Me.Label29.Size = New System.Drawing.Size(55, 18)
+        Me.Label29.Size = New System.Drawing.Size(37, 18)
         Me.Label29.TabIndex = 235
         Me.Label29.Text = "s3"
         Me.Label29.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
         '
         'Label30
         '
-        Me.Label30.Location = New System.Drawing.Point(335, 442)
+        Me.Label30.Location = New System.Drawing.Point(336, 442)
         Me.Label30.Name = "Label30"
-        Me.Label30.Size = New System.Drawing.Size(55, 18)
+        Me.Label30.Size = New System.Drawing.Size(37, 18)
         Me.Label30.TabIndex = 236
         Me.Label30.Text = "s4"
         Me.Label30.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
         '
         'Label31
         '
-        Me.Label31.Location = New System.Drawing.Point(390, 442)
+        Me.Label31.Location = New System.Drawing.Point(391, 442)
         Me.Label31.Name = "Label31"
-        Me.Label31.Size = New System.Drawing.Size(55, 18)
+        Me.Label31.Size = New System.Drawing.Size(37, 18)
         Me.Label31.TabIndex = 237
         Me.Label31.Text = "s5"
         Me.Label31.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
         '
         'Label32
         '
-        Me.Label32.Location = New System.Drawing.Point(445, 442)
+        Me.Label32.Location = New System.Drawing.Point(446, 442)
         Me.Label32.Name = "Label32"
-        Me.Label32.Size = New System.Drawing.Size(55, 18)
+        Me.Label32.Size = New System.Drawing.Size(37, 18)
         Me.Label32.TabIndex = 238
         Me.Label32.Text = "s6"
         Me.Label32.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
         '
         'Label33
         '
-        Me.Label33.Location = New System.Drawing.Point(500, 442)
+        Me.Label33.Location = New System.Drawing.Point(501, 442)
         Me.Label33.Name = "Label33"
-        Me.Label33.Size = New System.Drawing.Size(55, 18)
+        Me.Label33.Size = New System.Drawing.Size(37, 18)
         Me.Label33.TabIndex = 239
         Me.Label33.Text = "s7"
         Me.Label33.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
         '
         'Label34
         '
-        Me.Label34.Location = New System.Drawing.Point(555, 442)
+        Me.Label34.Location = New System.Drawing.Point(556, 442)
         Me.Label34.Name = "Label34"
-        Me.Label34.Size = New System.Drawing.Size(55, 18)
+        Me.Label34.Size = New System.Drawing.Size(37, 18)
         Me.Label34.TabIndex = 240
         Me.Label34.Text = "s8"
         Me.Label34.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
         '
         'Label35
         '
-        Me.Label35.Location = New System.Drawing.Point(610, 442)
+        Me.Label35.Location = New System.Drawing.Point(611, 442)
         Me.Label35.Name = "Label35"
-        Me.Label35.Size = New System.Drawing.Size(55, 18)
+        Me.Label35.Size = New System.Drawing.Size(37, 18)
         Me.Label35.TabIndex = 241
         Me.Label35.Text = "s9"
         Me.Label35.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
         '
         'Label36
         '
-        Me.Label36.Location = New System.Drawing.Point(665, 442)
+        Me.Label36.Location = New System.Drawing.Point(666, 442)
         Me.Label36.Name = "Label36"
-        Me.Label36.Size = New System.Drawing.Size(55, 18)
+        Me.Label36.Size = New System.Drawing.Size(37, 18)
         Me.Label36.TabIndex = 242
         Me.Label36.Text = "s10"
         Me.Label36.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
         '
         'Label37
         '
-        Me.Label37.Location = New System.Drawing.Point(720, 442)
+        Me.Label37.Location = New System.Drawing.Point(721, 442)
         Me.Label37.Name = "Label37"
-        Me.Label37.Size = New System.Drawing.Size(55, 18)
+        Me.Label37.Size = New System.Drawing.Size(37, 18)
         Me.Label37.TabIndex = 243
         Me.Label37.Text = "s11"
         Me.Label37.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
         '
         'Label38
         '
-        Me.Label38.Location = New System.Drawing.Point(775, 442)
+        Me.Label38.Location = New System.Drawing.Point(776, 442)
         Me.Label38.Name = "Label38"
-        Me.Label38.Size = New System.Drawing.Size(55, 18)
+        Me.Label38.Size = New System.Drawing.Size(37, 18)
         Me.Label38.TabIndex = 244
         Me.Label38.Text = "s12"
         Me.Label38.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
         '
         'Label39
         '
-        Me.Label39.Location = New System.Drawing.Point(830, 442)
+        Me.Label39.Location = New System.Drawing.Point(831, 442)
         Me.Label39.Name = "Label39"
-        Me.Label39.Size = New System.Drawing.Size(55, 18)
+        Me.Label39.Size = New System.Drawing.Size(37, 18)
         Me.Label39.TabIndex = 245
         Me.Label39.Text = "s13"
         Me.Label39.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
         '
         'Label40
         '
-        Me.Label40.Location = New System.Drawing.Point(885, 442)
+        Me.Label40.Location = New System.Drawing.Point(886, 442)
         Me.Label40.Name = "Label40"
-        Me.Label40.Size = New System.Drawing.Size(55, 18)
+        Me.Label40.Size = New System.Drawing.Size(37, 18)
         Me.Label40.TabIndex = 246
         Me.Label40.Text = "s14"
         Me.Label40.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
         '
         'Label41
         '
-        Me.Label41.Location = New System.Drawing.Point(940, 442)
+        Me.Label41.Location = New System.Drawing.Point(941, 442)
         Me.Label41.Name = "Label41"
-        Me.Label41.Size = New System.Drawing.Size(55, 18)
+        Me.Label41.Size = New System.Drawing.Size(37, 18)
         Me.Label41.TabIndex = 247
         Me.Label41.Text = "s15"
         Me.Label41.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
@@ -891,113 +891,113 @@ Partial Class Odd2
         '
         'TextBox141
         '
-        Me.TextBox141.Location = New System.Drawing.Point(228, 462)
+        Me.TextBox141.Location = New System.Drawing.Point(226, 462)
         Me.TextBox141.Name = "TextBox141"
-        Me.TextBox141.Size = New System.Drawing.Size(49, 21)
+        Me.TextBox141.Size = New System.Drawing.Size(37, 21)
         Me.TextBox141.TabIndex = 73
         Me.TextBox141.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
         '
         'TextBox142
         '
-        Me.TextBox142.Location = New System.Drawing.Point(283, 462)
+        Me.TextBox142.Location = New System.Drawing.Point(281, 462)
         Me.TextBox142.Name = "TextBox142"
-        Me.TextBox142.Size = New System.Drawing.Size(49, 21)
+        Me.TextBox142.Size = New System.Drawing.Size(37, 21)
         Me.TextBox142.TabIndex = 74
         Me.TextBox142.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
         '
         'TextBox143
         '
-        Me.TextBox143.Location = New System.Drawing.Point(338, 462)
+        Me.TextBox143.Location = New System.Drawing.Point(336, 462)
         Me.TextBox143.Name = "TextBox143"
-        Me.TextBox143.Size = New System.Drawing.Size(49, 21)
+        Me.TextBox143.Size = New System.Drawing.Size(37, 21)
         Me.TextBox143.TabIndex = 75
         Me.TextBox143.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
         '
         'TextBox144
         '
-        Me.TextBox144.Location = New System.Drawing.Point(393, 462)
+        Me.TextBox144.Location = New System.Drawing.Point(391, 462)
         Me.TextBox144.Name = "TextBox144"
-        Me.TextBox144.Size = New System.Drawing.Size(49, 21)
+        Me.TextBox144.Size = New System.Drawing.Size(37, 21)
         Me.TextBox144.TabIndex = 76
         Me.TextBox144.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
         '
         'TextBox145
         '
-        Me.TextBox145.Location = New System.Drawing.Point(448, 462)
+        Me.TextBox145.Location = New System.Drawing.Point(446, 462)
         Me.TextBox145.Name = "TextBox145"
-        Me.TextBox145.Size = New System.Drawing.Size(49, 21)
+        Me.TextBox145.Size = New System.Drawing.Size(37, 21)
         Me.TextBox145.TabIndex = 77
         Me.TextBox145.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
         '
         'TextBox146
         '
-        Me.TextBox146.Location = New System.Drawing.Point(503, 462)
+        Me.TextBox146.Location = New System.Drawing.Point(501, 462)
         Me.TextBox146.Name = "TextBox146"
-        Me.TextBox146.Size = New System.Drawing.Size(49, 21)
+        Me.TextBox146.Size = New System.Drawing.Size(37, 21)
         Me.TextBox146.TabIndex = 78
         Me.TextBox146.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
         '
         'TextBox147
         '
-        Me.TextBox147.Location = New System.Drawing.Point(558, 462)
+        Me.TextBox147.Location = New System.Drawing.Point(556, 462)
         Me.TextBox147.Name = "TextBox147"
-        Me.TextBox147.Size = New System.Drawing.Size(49, 21)
+        Me.TextBox147.Size = New System.Drawing.Size(37, 21)
         Me.TextBox147.TabIndex = 79
         Me.TextBox147.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
         '
         'TextBox148
         '
-        Me.TextBox148.Location = New System.Drawing.Point(613, 462)
+        Me.TextBox148.Location = New System.Drawing.Point(611, 462)
         Me.TextBox148.Name = "TextBox148"
-        Me.TextBox148.Size = New System.Drawing.Size(49, 21)
+        Me.TextBox148.Size = New System.Drawing.Size(37, 21)
         Me.TextBox148.TabIndex = 80
         Me.TextBox148.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
         '
         'TextBox149
         '
-        Me.TextBox149.Location = New System.Drawing.Point(668, 462)
+        Me.TextBox149.Location = New System.Drawing.Point(666, 462)
         Me.TextBox149.Name = "TextBox149"
-        Me.TextBox149.Size = New System.Drawing.Size(49, 21)
+        Me.TextBox149.Size = New System.Drawing.Size(37, 21)
         Me.TextBox149.TabIndex = 81
         Me.TextBox149.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
         '
         'TextBox150
         '
-        Me.TextBox150.Location = New System.Drawing.Point(723, 462)
+        Me.TextBox150.Location = New System.Drawing.Point(721, 462)
         Me.TextBox150.Name = "TextBox150"
-        Me.TextBox150.Size = New System.Drawing.Size(49, 21)
+        Me.TextBox150.Size = New System.Drawing.Size(37, 21)
         Me.TextBox150.TabIndex = 82
         Me.TextBox150.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
         '
         'TextBox151
         '
-        Me.TextBox151.Location = New System.Drawing.Point(778, 462)
+        Me.TextBox151.Location = New System.Drawing.Point(776, 462)
         Me.TextBox151.Name = "TextBox151"
-        Me.TextBox151.Size = New System.Drawing.Size(49, 21)
+        Me.TextBox151.Size = New System.Drawing.Size(37, 21)
         Me.TextBox151.TabIndex = 83
         Me.TextBox151.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
         '
         'TextBox152
         '
-        Me.TextBox152.Location = New System.Drawing.Point(833, 462)
+        Me.TextBox152.Location = New System.Drawing.Point(831, 462)
         Me.TextBox152.Name = "TextBox152"
-        Me.TextBox152.Size = New System.Drawing.Size(49, 21)
+        Me.TextBox152.Size = New System.Drawing.Size(37, 21)
         Me.TextBox152.TabIndex = 84
         Me.TextBox152.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
         '
         'TextBox153
         '
-        Me.TextBox153.Location = New System.Drawing.Point(888, 462)
+        Me.TextBox153.Location = New System.Drawing.Point(886, 462)
         Me.TextBox153.Name = "TextBox153"
-        Me.TextBox153.Size = New System.Drawing.Size(49, 21)
+        Me.TextBox153.Size = New System.Drawing.Size(37, 21)
         Me.TextBox153.TabIndex = 85
         Me.TextBox153.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
         '
         'TextBox154
         '
-        Me.TextBox154.Location = New System.Drawing.Point(943, 462)
+        Me.TextBox154.Location = New System.Drawing.Point(941, 462)
         Me.TextBox154.Name = "TextBox154"
-        Me.TextBox154.Size = New System.Drawing.Size(49, 21)
+        Me.TextBox154.Size = New System.Drawing.Size(37, 21)
         Me.TextBox154.TabIndex = 86
         Me.TextBox154.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
         '
