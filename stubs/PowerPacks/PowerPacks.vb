@@ -1,6 +1,6 @@
 ' Stand-in for Microsoft.VisualBasic.PowerPacks (not to be had on this machine): only the members
 ' the designer files set. ShapeContainer is a control behind the others on its form that draws
-' its lines and rectangles.
+' its lines and rectangles; when the form scales its controls to its font, the shapes scale too.
 Namespace Global.Microsoft.VisualBasic.PowerPacks
 
     Public MustInherit Class Shape
@@ -8,6 +8,7 @@ Namespace Global.Microsoft.VisualBasic.PowerPacks
         Public Property Anchor As System.Windows.Forms.AnchorStyles
         Public Property BorderWidth As Integer = 1
         Friend MustOverride Sub Kresli(g As System.Drawing.Graphics)
+        Friend MustOverride Sub Zmen(mierka As System.Drawing.SizeF)
     End Class
 
     Public Class LineShape
@@ -21,6 +22,10 @@ Namespace Global.Microsoft.VisualBasic.PowerPacks
                 g.DrawLine(pero, X1, Y1, X2, Y2)
             End Using
         End Sub
+        Friend Overrides Sub Zmen(mierka As System.Drawing.SizeF)
+            X1 = CInt(X1 * mierka.Width) : X2 = CInt(X2 * mierka.Width)
+            Y1 = CInt(Y1 * mierka.Height) : Y2 = CInt(Y2 * mierka.Height)
+        End Sub
     End Class
 
     Public Class RectangleShape
@@ -32,6 +37,10 @@ Namespace Global.Microsoft.VisualBasic.PowerPacks
                 g.DrawRectangle(pero, New System.Drawing.Rectangle(Location, Size))
             End Using
         End Sub
+        Friend Overrides Sub Zmen(mierka As System.Drawing.SizeF)
+            Location = New System.Drawing.Point(CInt(Location.X * mierka.Width), CInt(Location.Y * mierka.Height))
+            Size = New System.Drawing.Size(CInt(Size.Width * mierka.Width), CInt(Size.Height * mierka.Height))
+        End Sub
     End Class
 
     Public Class ShapeContainer
@@ -42,6 +51,13 @@ Namespace Global.Microsoft.VisualBasic.PowerPacks
             MyBase.OnPaint(e)
             For Each tvar As Shape In Shapes
                 tvar.Kresli(e.Graphics)
+            Next
+        End Sub
+
+        Protected Overrides Sub ScaleControl(mierka As System.Drawing.SizeF, specified As System.Windows.Forms.BoundsSpecified)
+            MyBase.ScaleControl(mierka, specified)
+            For Each tvar As Shape In Shapes
+                tvar.Zmen(mierka)
             Next
         End Sub
     End Class
