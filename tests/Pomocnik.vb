@@ -10,6 +10,8 @@ Public Module Pomocnik
 
     Private ReadOnly fronta As New BlockingCollection(Of Action)
     Private vlakno As Thread
+    ' Modálne okná, ktoré testy videli (aj okná správ: Mono ich po zatvorení neuvoľní).
+    Private ReadOnly okna As New List(Of Form)
 
     ''' <summary>Spustí akciu na vlákne okien a počká na ňu; jej výnimku hodí ďalej.</summary>
     Public Sub NaUI(akcia As Action)
@@ -22,6 +24,7 @@ Public Module Pomocnik
             vlakno.SetApartmentState(ApartmentState.STA)
             vlakno.IsBackground = True
             vlakno.Start()
+            AddHandler AppDomain.CurrentDomain.ProcessExit, Sub() NaUI(AddressOf ZatvorFormulare)
         End If
         Dim chyba As Exception = Nothing
         Dim hotovo As New ManualResetEventSlim
@@ -50,17 +53,36 @@ Public Module Pomocnik
     ''' </summary>
     Public Sub NovyStart(Optional prihlas As Boolean = True)
         KopirujAdresar(Path.Combine(Adresar, "vzor"), Adresar)
-        For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
-            f.Dispose()
-        Next
+        ZatvorFormulare()
         ds_01ABJ = New DataSet : ds_01A = New DataSet : ds_01B = New DataSet : ds_01J = New DataSet
         dvNew_01A = New DataView : dvNew_01B = New DataView
         dvNew_reg_dot = New DataView : dvNew_reg_z = New DataView
-        Global.v18.My.MyProject.Forms.Menu = Nothing
         Global.v18.My.MyProject.Forms.Menu.Show()
         If prihlas Then
             strRok = "2024" : strMesiac = "09" : heslo = True
         End If
+    End Sub
+
+    ''' <summary>
+    ''' Zavrie a uvoľní všetky formuláre, aj predvolené, ktoré sa neukázali: formulár, ktorý
+    ''' ostane finalizátoru, Mono na konci behu zhodí.
+    ''' </summary>
+    Private Sub ZatvorFormulare()
+        For Each f In okna
+            f.Dispose()
+        Next
+        okna.Clear()
+        For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
+            f.Dispose()
+        Next
+        Dim formulare = Global.v18.My.MyProject.Forms
+        For Each pole In formulare.GetType().GetFields(Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+            Dim f = TryCast(pole.GetValue(formulare), Form)
+            If f IsNot Nothing Then
+                f.Dispose()
+                pole.SetValue(formulare, Nothing)
+            End If
+        Next
     End Sub
 
     Private Sub KopirujAdresar(odkial As String, kam As String)
@@ -88,6 +110,7 @@ Public Module Pomocnik
                                               For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
                                                   If Not f.Modal OrElse videne.Contains(f) OrElse Not f.Visible Then Continue For
                                                   videne.Add(f)
+                                                  okna.Add(f)
                                                   If f.GetType().Name = "MessageBoxForm" Then
                                                       hlasky.Add(f.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(f))
                                                       f.DialogResult = If(fronta.Count > 0, fronta.Dequeue(), DialogResult.OK)
