@@ -254,6 +254,15 @@ Public Class pos_kur
 
     End Sub
 
+    ''' <summary>
+    ''' iniDS_pos_kur_01A fills the shared table sv18_01A with its own columns. Reset on leaving, so
+    ''' that the next iniDS_01A builds the table again in the file's column order, which other
+    ''' forms read by position.
+    ''' </summary>
+    Private Sub pos_kur_FormClosed(sender As Object, e As FormClosedEventArgs) Handles Me.FormClosed
+        ds_01A.Tables("sv18_01A").Reset()
+    End Sub
+
     Public Sub urobHlavicku(ByVal pocSam, ByVal pocPrid)
         Dim celkom As Integer = pocSam + pocPrid
         RichTextBoxEx1.Text = RichTextBoxEx1.Text + "Výkaz o jazykovej škole".PadLeft(62) + vbCrLf + vbCrLf + "podľa stavu k 15. 09. 2024".PadLeft(64) + vbCrLf + vbCrLf + vbCrLf

@@ -18,15 +18,23 @@ Public Class VystupyTests
     ''' správ, ktoré potom otvorí, dostali odpoveď.
     ''' </summary>
     Private Function Spusti(polozka As ToolStripMenuItem, odpovede As DialogResult(), naOkne As Action(Of Form)) As List(Of String)
-        Return SOdpovedami(Sub() polozka.PerformClick(), odpovede,
+        Dim chyba As Exception = Nothing
+        Spusti = SOdpovedami(Sub() polozka.PerformClick(), odpovede,
                            Sub(f)
                                If Not TypeOf f Is PrintPreviewDialog Then
-                                   f.BeginInvoke(Sub() naOkne(f))
+                                   f.BeginInvoke(Sub()
+                                                     Try
+                                                         naOkne(f)
+                                                     Catch ex As Exception
+                                                         chyba = ex : f.DialogResult = DialogResult.Abort
+                                                     End Try
+                                                 End Sub)
                                    Return
                                End If
                                If nahlady.Add(f) Then AddHandler f.VisibleChanged, Sub() If f.Visible Then f.BeginInvoke(Sub() f.Close())
                                f.Close()
                            End Sub)
+        If chyba IsNot Nothing Then Throw New Exception(chyba.Message, chyba)
     End Function
 
     ''' <summary>
@@ -207,10 +215,37 @@ Public Class VystupyTests
                                                         text = p.RichTextBoxEx1.Text
                                                         p.cmdNaspat.PerformClick()
                                                     End Sub)
-        File.WriteAllText("/tmp/i10b/pk.txt", text) 'LADENIE
         Assert.Contains("│Kraj Bratislava                │               5│                    50│", text)
         Assert.Contains("│Kraj Banská Bystrica           │               1│                     7│", text)
         Assert.Contains("│Slovensko                      │               6│                    57│", text)
+    End Sub
+
+    Private Function Zostava(polozka As ToolStripMenuItem, odpovede As DialogResult()) As String
+        Dim text As String = Nothing
+        Spusti(polozka, odpovede, Sub(f)
+                                      DirectCast(f.Controls("cmdUrobZostavu"), Button).PerformClick()
+                                      text = f.Controls("RichTextBoxEx1").Text
+                                      DirectCast(f.Controls("cmdNaspat"), Button).PerformClick()
+                                  End Sub)
+        Return text
+    End Function
+
+    ''' <summary>
+    ''' Sumár poslucháčov plní tabuľku sv18_01A v ds_01A inými stĺpcami; zostavy, ktoré ju potom
+    ''' čítajú (sumárny výkaz po pozícii stĺpca), musia dať to isté ako bez neho.
+    ''' </summary>
+    <Fact>
+    Public Sub Zostavy_NezavisiaOdPoradia()
+        NovyStart()
+        DveSkoly()
+        Dim sumar = Zostava(Menu.SumárnyVýkazToolStripMenuItem, {DialogResult.Yes})
+        Dim analyt = Zostava(Menu.AnalytickýVýkazToolStripMenuItem, {DialogResult.Yes})
+        NovyStart()
+        DveSkoly()
+        ds_01A = New DataSet ' ako po štarte programu: Vykaz tabuľku sv18_01A už naplnil
+        Assert.Contains("Kraj Bratislava", Zostava(Menu.NovýVýkazToolStripMenuItem, {}))
+        Assert.Equal(sumar, Zostava(Menu.SumárnyVýkazToolStripMenuItem, {DialogResult.Yes}))
+        Assert.Equal(analyt, Zostava(Menu.AnalytickýVýkazToolStripMenuItem, {DialogResult.Yes}))
     End Sub
 
     <Fact>
