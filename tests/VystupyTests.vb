@@ -90,47 +90,45 @@ Public Class VystupyTests
     End Function
 
     <Fact>
-    Public Sub Kriteria_ZTrochPonuk_ZapiseSvojSubor()
+    Public Sub Kriteria_ZTrochPonuk_ZapiseSvojSubor_TlacOtvoriZostavu()
         NovyStart()
-        For Each p In {(Menu.PodľaZoznamuToolStripMenuItem, "kriteria_j.txt", "Jednotkové"),
-                       (Menu.VýberKritériíToolStripMenuItem1, "kriteria_s.txt", "Sumárne"),
-                       (Menu.VýberKritériíToolStripMenuItem, "kriteria_a.txt", "Analytické")}
-            Dim titul As String = Nothing
+        For Each p In {(Menu.PodľaZoznamuToolStripMenuItem, "kriteria_j.txt", "Jednotkové", "jednotkovy"),
+                       (Menu.VýberKritériíToolStripMenuItem1, "kriteria_s.txt", "Sumárne", "sumarny"),
+                       (Menu.VýberKritériíToolStripMenuItem, "kriteria_a.txt", "Analytické", "analyticky")}
+            Dim titul As String = Nothing, zostava As String = Nothing
             Dim hlasky = Spusti(p.Item1, {}, Sub(f)
+                                                 If Not TypeOf f Is kriteria Then
+                                                     zostava = f.Name : DirectCast(f.Controls("cmdNaspat"), Button).PerformClick()
+                                                     Return
+                                                 End If
                                                  Dim k = DirectCast(f, kriteria)
                                                  titul = k.Text
                                                  k.cmdOkres.PerformClick() : k.clbVsetko.SetItemChecked(0, True) : k.cmdZapis.PerformClick()
                                                  k.cmdKraj.PerformClick() : k.clbVsetko.SetItemChecked(5, True) : k.cmdZapis.PerformClick()
                                                  k.cmdPrevadzkar.PerformClick() : k.clbVsetko.SetItemChecked(3, True)
                                                  k.cmdZriadovatel.PerformClick() : k.clbVsetko.SetItemChecked(1, True) : k.cmdZapis.PerformClick()
+                                                 k.Button1.PerformClick()
                                                  k.cmdCancel.PerformClick()
                                              End Sub)
             Assert.Equal("Výber kritérií - " & p.Item3 & " zostavy", titul)
-            Assert.Equal(3, hlasky.Count)
-            Assert.All(hlasky, Sub(h) Assert.Equal("Aktuálny súbor kritérií bol zapísaný !", h))
+            Assert.Equal(Enumerable.Repeat("Aktuálny súbor kritérií bol zapísaný !", 3), hlasky)
             Assert.Equal({"okres,101,Bratislava I", "kraj,6,Banskobystrický kraj", "forma zriaďovateľa,2,súkromná"}, Subor(p.Item2))
+            Assert.Equal(p.Item4, zostava)
         Next
     End Sub
 
     <Fact>
-    Public Sub Kriteria_VymazeZaskrtnuteRiadky_TlacOtvoriZostavu()
+    Public Sub Kriteria_VymazeZaskrtnuteRiadky()
         NovyStart()
         File.WriteAllLines(Path.Combine(Adresar, "kriteria_j.txt"), {"okres,101,Bratislava I", "okres,102,Bratislava II", "prevádzkár,1,Okresný úrad v sídle kraja"})
-        Dim zostava As Form = Nothing
-        Dim hlasky = Spusti(Menu.PodľaZoznamuToolStripMenuItem, {}, Sub(f)
-                                                                        If TypeOf f Is jednotkovy Then
-                                                                            zostava = f : DirectCast(f, jednotkovy).cmdNaspat.PerformClick()
-                                                                            Return
-                                                                        End If
-                                                                        Dim k = DirectCast(f, kriteria)
-                                                                        k.DataGridView1.Rows(0).Cells(0).Value = True
-                                                                        k.DataGridView1.Rows(2).Cells(0).Value = True
-                                                                        k.cmdZrus.PerformClick()
-                                                                        k.Button1.PerformClick()
-                                                                        k.cmdCancel.PerformClick()
-                                                                    End Sub)
+        Spusti(Menu.PodľaZoznamuToolStripMenuItem, {}, Sub(f)
+                                                           Dim k = DirectCast(f, kriteria)
+                                                           k.DataGridView1.Rows(0).Cells(0).Value = True
+                                                           k.DataGridView1.Rows(2).Cells(0).Value = True
+                                                           k.cmdZrus.PerformClick()
+                                                           k.cmdCancel.PerformClick()
+                                                       End Sub)
         Assert.Equal({"okres,102,Bratislava II"}, Subor("kriteria_j.txt"))
-        Assert.IsType(Of jednotkovy)(zostava)
     End Sub
 
     <Fact>
