@@ -40,6 +40,7 @@ Partial Class Menu
         Me.NovéToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.VýberKritériíToolStripMenuItem2 = New System.Windows.Forms.ToolStripMenuItem()
         Me.NovýVýkazToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
+        Me.ExportToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.KoniecToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.UkončeniePráceToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.Button1 = New System.Windows.Forms.Button()
@@ -83,7 +84,7 @@ Partial Class Menu
         '
         'VýstupyToolStripMenuItem
         '
-        Me.VýstupyToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.JednotkovéToolStripMenuItem, Me.ToolStripMenuItem2, Me.SumárneToolStripMenuItem, Me.NovéToolStripMenuItem})
+        Me.VýstupyToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.JednotkovéToolStripMenuItem, Me.ToolStripMenuItem2, Me.SumárneToolStripMenuItem, Me.NovéToolStripMenuItem, Me.ExportToolStripMenuItem})
         Me.VýstupyToolStripMenuItem.Name = "VýstupyToolStripMenuItem"
         Me.VýstupyToolStripMenuItem.Size = New System.Drawing.Size(61, 20)
         Me.VýstupyToolStripMenuItem.Text = "Výstupy"
@@ -164,6 +165,12 @@ Partial Class Menu
         Me.NovýVýkazToolStripMenuItem.Size = New System.Drawing.Size(225, 22)
         Me.NovýVýkazToolStripMenuItem.Text = "Sumár poslucháčov a kurzov"
         '
+        'ExportToolStripMenuItem
+        '
+        Me.ExportToolStripMenuItem.Name = "ExportToolStripMenuItem"
+        Me.ExportToolStripMenuItem.Size = New System.Drawing.Size(225, 22)
+        Me.ExportToolStripMenuItem.Text = "Export"
+        '
         'KoniecToolStripMenuItem
         '
         Me.KoniecToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.UkončeniePráceToolStripMenuItem})
@@ -230,4 +237,5 @@ Partial Class Menu
     Friend WithEvents NovéToolStripMenuItem As ToolStripMenuItem
     Friend WithEvents VýberKritériíToolStripMenuItem2 As ToolStripMenuItem
     Friend WithEvents NovýVýkazToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents ExportToolStripMenuItem As ToolStripMenuItem
 End Class

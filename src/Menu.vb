@@ -94,7 +94,7 @@ Public Class Menu
                     str = OpenFileDialog1.FileName
                     ' Keeps only the folder part, e.g. "D:\x\register.dbf" gives "D:\x". The query
                     ' always reads register.dbf from that folder, whatever file name was picked.
-                    trz = str.LastIndexOf("\")
+                    trz = str.LastIndexOf(IO.Path.DirectorySeparatorChar)
                     register_path = str.Remove(trz)
 
                     ' Only the register is read through con_register. The code tables below still
@@ -237,7 +237,7 @@ Public Class Menu
         cisJazykov.ShowDialog()
     End Sub
 
-    Private Sub ExportToolStripMenuItem_Click(sender As Object, e As EventArgs)
+    Private Sub ExportToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles ExportToolStripMenuItem.Click
         export.ShowDialog()
     End Sub
 

@@ -161,7 +161,7 @@ Public Class export
         cvfilename = cvfilename + ".dbf"
         ' Splits the path into folder "C:\data" and file name "out.dbf", because the dBase
         ' provider takes a folder as its data source and treats each file in it as a table.
-        cvmiesto = cvfilename.LastIndexOf("\")
+        cvmiesto = cvfilename.LastIndexOf(Path.DirectorySeparatorChar)
         cvnazov = cvfilename.Substring(cvmiesto + 1)
         cvfilename = cvfilename.Remove(cvmiesto)
 
@@ -307,7 +307,7 @@ Public Class export
         cvmiesto = cvfilename.LastIndexOf(".")
         cvfilename = cvfilename.Remove(cvmiesto)
         cvfilename = cvfilename + ".dbf"
-        cvmiesto = cvfilename.LastIndexOf("\")
+        cvmiesto = cvfilename.LastIndexOf(Path.DirectorySeparatorChar)
         cvnazov = cvfilename.Substring(cvmiesto + 1)
         cvfilename = cvfilename.Remove(cvmiesto)
 

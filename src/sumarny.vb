@@ -223,11 +223,33 @@ Public Class sumarny
         Return False
     End Function
 
-    ' PLACEHOLDER until the issue "Sumárny výkaz: prisumujO1 and prisumujO2 are missing" writes them.
-    Sub prisumujO1()
+    Sub prisumujO1() ' 01B stlpce 4-14 (P0100_02..12) do sumarO1
+        prisumujO1O2(sumarO1, 4, 14)
     End Sub
 
-    Sub prisumujO2()
+    Sub prisumujO2() ' 01B stlpce 15-28 (P0200_02..15) do sumarO2
+        prisumujO1O2(sumarO2, 15, 28)
+    End Sub
+
+    ''' <summary>
+    ''' Adds the 01B rows of one school (dv_01B) into poleO1O2, one slot of dimension 2 per
+    ''' language, keyed by JAZMZN in field 0. A new language takes the empty slot 0 that
+    ''' cmdUrobZostavu_Click leaves, or else a slot added at the end.
+    ''' </summary>
+    Sub prisumujO1O2(ByRef poleO1O2 As String(,), iOd As Integer, iDo As Integer)
+        For ri As Integer = 0 To dv_01B.Count - 1
+            Dim izpr As Integer
+            For izpr = 0 To UBound(poleO1O2, 2)
+                If dv_01B(ri)("JAZMZN") = poleO1O2(0, izpr) Then Exit For
+            Next
+            If izpr > UBound(poleO1O2, 2) Then ' novy jazyk
+                If Len(poleO1O2(0, 0)) = 0 Then izpr = 0 Else ReDim Preserve poleO1O2(iDo - iOd + 1, izpr)
+                poleO1O2(0, izpr) = dv_01B(ri)("JAZMZN")
+            End If
+            For c As Integer = iOd To iDo
+                poleO1O2(c - iOd + 1, izpr) += dv_01B(ri)(c)
+            Next
+        Next
     End Sub
 
     Sub prisumujO1O2_old(poleO1O2, iOd, iDo) ' tu musim zadat ci 0100-0110 alebo 0200-0203,(
