@@ -1,4 +1,3 @@
-Imports System.Data.OleDb
 Imports System.IO
 
 ' Export (Výstupy > Export) a hľadanie register.dbf pri štarte; dialóg Mono vracia cesty s "/".
@@ -6,15 +5,21 @@ Public Class ExportTests
 
     ' Dialóg súborov Mono: cesta do poľa s menom súboru (TabIndex 1) a tlačidlo Otvoriť.
     Private Shared Sub Vyber(f As Form, subor As String)
+        Console.WriteLine("VYBER " & f.GetType().FullName & " " & f.Text)
         f.Controls.OfType(Of ComboBox)().First(Function(c) c.TabIndex = 1).Text = subor
         CType(f.AcceptButton, Button).PerformClick()
     End Sub
 
+    ' Číta cez triedy OleDb z v18 (v testoch je meno System.Data.OleDb dvojznačné).
     Private Shared Function Citaj(adresar As String, sql As String) As DataTable
-        Dim t As New DataTable
-        Dim da As New OleDbDataAdapter(sql, "Provider=Microsoft.ACE.OLEDB.12.0;Data Source=" & adresar & ";Extended Properties=DBASE III;")
-        da.Fill(t)
-        Return t
+        Dim typ = Function(t As String) GetType(Global.v18.Menu).Assembly.GetType("System.Data.OleDb." & t)
+        Dim cn As Object = Activator.CreateInstance(typ("OleDbConnection"))
+        cn.ConnectionString = "Provider=Microsoft.ACE.OLEDB.12.0;Data Source=" & adresar & ";Extended Properties=DBASE III;"
+        Dim da As Object = Activator.CreateInstance(typ("OleDbDataAdapter"))
+        da.SelectCommand = Activator.CreateInstance(typ("OleDbCommand"), sql, cn)
+        Dim ds As New DataSet
+        da.Fill(ds, "t")
+        Return ds.Tables("t")
     End Function
 
     Private ReadOnly ciel As String = Path.Combine(Path.GetTempPath(), "v18export")

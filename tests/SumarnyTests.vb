@@ -3,8 +3,8 @@ Imports System.IO
 ' Sumárny výkaz (sumarny): dve školy s rovnakým jazykom, prvá aj s ďalším jazykom.
 Public Class SumarnyTests
 
-    Private Const SKOLA1 As String = "KOD1"
-    Private Const SKOLA2 As String = "KOD2"
+    Private Const SKOLA1 As String = "017050001"
+    Private Const SKOLA2 As String = "017050003"
 
     ' Výkazy dvoch škôl zapísané cez dataset a adaptéry Module2 ako pri ukladaní vo formulároch:
     ' SKOLA1 (kraj 1, samostatná) má všade 1, angličtinu 1 a nemčinu 2; SKOLA2 (kraj 2,
@@ -12,11 +12,12 @@ Public Class SumarnyTests
     Private Sub ZapisDveSkoly()
         NaUI(Sub()
                  con_01ab.ConnectionString = con.ConnectionString
-                 iniDS_01A() : iniDS_01B()
-                 Dim b1 As New OleDb.OleDbCommandBuilder(da_01A), b2 As New OleDb.OleDbCommandBuilder(da_01B)
+                 iniDS_01A() : iniDS_01B() : iniDS_J()
+                 Dim staviac = GetType(Global.v18.Menu).Assembly.GetType("System.Data.OleDb.OleDbCommandBuilder")
+                 Activator.CreateInstance(staviac, da_01A) : Activator.CreateInstance(staviac, da_01B)
                  PridajSkolu(SKOLA1, "101", "1", 1)
-                 PridajSkolu(SKOLA2, "201", "0", 10)
-                 PridajJazyk(SKOLA1, "EN", 1) : PridajJazyk(SKOLA1, "NJ", 2) : PridajJazyk(SKOLA2, "EN", 10)
+                 PridajSkolu(SKOLA2, "207", "0", 10)
+                 PridajJazyk(SKOLA1, "EN", 1) : PridajJazyk(SKOLA1, "DE", 2) : PridajJazyk(SKOLA2, "EN", 10)
                  da_01A.Update(ds_01A, "sv18_01A") : da_01B.Update(ds_01B, "sv18_01B")
              End Sub)
     End Sub
@@ -60,8 +61,8 @@ Public Class SumarnyTests
         ZapisDveSkoly()
         Dim text = Zostava()
 
-        Assert.Contains(RiadokO1("EN", 11), text) : Assert.Contains(RiadokO1("NJ", 2), text)
-        Assert.Contains(RiadokO2("EN", 11), text) : Assert.Contains(RiadokO2("NJ", 2), text)
+        Assert.Contains(RiadokO1("EN", 11), text) : Assert.Contains(RiadokO1("DE", 2), text)
+        Assert.Contains(RiadokO2("EN", 11), text) : Assert.Contains(RiadokO2("DE", 2), text)
         Assert.Equal(2, text.Split(New String() {dajTextJazyka("EN").PadRight(31)}, StringSplitOptions.None).Length - 1)
         Assert.Contains("Počet škôl celkom       :2", text)
         Assert.Contains("Počet samostatných škôl :1", text)
@@ -79,7 +80,7 @@ Public Class SumarnyTests
         FileClose(1)
         Dim text = Zostava()
 
-        Assert.Contains(RiadokO1("EN", 1), text) : Assert.Contains(RiadokO1("NJ", 2), text)
+        Assert.Contains(RiadokO1("EN", 1), text) : Assert.Contains(RiadokO1("DE", 2), text)
         Assert.Contains("Počet škôl celkom       :1", text)
         Assert.Contains("│0301  │     1│", text)
         Assert.Contains("Zoznam kritérií :kraj - 1(Bratislavský kraj)", text)
