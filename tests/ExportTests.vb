@@ -5,7 +5,6 @@ Public Class ExportTests
 
     ' Dialóg súborov Mono: cesta do poľa s menom súboru (TabIndex 1) a tlačidlo Otvoriť.
     Private Shared Sub Vyber(f As Form, subor As String)
-        Console.WriteLine("VYBER " & f.GetType().FullName & " " & f.Text)
         f.Controls.OfType(Of ComboBox)().First(Function(c) c.TabIndex = 1).Text = subor
         CType(f.AcceptButton, Button).PerformClick()
     End Sub
@@ -30,7 +29,15 @@ Public Class ExportTests
         File.WriteAllText(Path.Combine(ciel, "vystup.dbf"), "") ' dialóg Otvoriť chce existujúci súbor
         Return SOdpovedami(Sub() Global.v18.My.MyProject.Forms.Menu.ExportToolStripMenuItem.PerformClick(), {},
                            Sub(f)
-                               If TypeOf f Is export Then tlacidlo(f).PerformClick() : f.Close() Else Vyber(f, Path.Combine(ciel, "vystup.dbf"))
+                               ' Časovač Mono počas svojho Tick ďalej netiká, preto tlačidlo až po ňom.
+                               If TypeOf f Is export Then
+                                   f.BeginInvoke(Sub()
+                                                     tlacidlo(f).PerformClick()
+                                                     f.Close()
+                                                 End Sub)
+                               Else
+                                   Vyber(f, Path.Combine(ciel, "vystup.dbf"))
+                               End If
                            End Sub)
     End Function
 

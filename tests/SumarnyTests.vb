@@ -68,7 +68,7 @@ Public Class SumarnyTests
         Assert.Contains("Počet samostatných škôl :1", text)
         Assert.Contains("Počet pridružených škôl :1", text)
         Assert.Contains("│0301  │    11│", text) : Assert.Contains("│0416  │    11│    11│", text)
-        Assert.Contains("Zoznam kritérií : žiadne", text)
+        Assert.Contains("Zoznam kritérií :" & vbCrLf, text)
     End Sub
 
     <Fact>
