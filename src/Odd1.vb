@@ -416,7 +416,7 @@ Public Class Odd1
 
     Sub mazeErroryO1()
         For Each ctl As Control In Me.Controls
-            ErrorProvider2.SetError(ctl, Nothing)
+            If TypeOf ctl Is TextBox Or TypeOf ctl Is Label Then ErrorProvider2.SetError(ctl, Nothing)
         Next
     End Sub
 
