@@ -141,6 +141,8 @@ Public Class jednotkovy
             End If
             Console.WriteLine("KUKUKUK")
             dv_01A.RowFilter = "kodsko='" & TBkodsko.Text & "'"
+            ' A report by code lists no criteria, whatever an earlier report by criteria left here.
+            retKriteria = ""
             Console.WriteLine("KUKUKUK")
         Else
             where = urobWhere()
@@ -681,6 +683,13 @@ Public Class jednotkovy
     Private Sub cmdNaspat_Click(sender As Object, e As EventArgs) Handles cmdNaspat.Click
         refreshAll()
         Me.Close()
+    End Sub
+    ''' <summary>
+    ''' Mono validates every control when a form closes, so the empty or unknown code in TBkodsko
+    ''' would cancel Naspäť and the window's close box. Closing never depends on the code.
+    ''' </summary>
+    Private Sub jednotkovy_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
+        e.Cancel = False
     End Sub
     Private Sub refreshAll()
         TBFormaz.Text = ""
