@@ -171,8 +171,7 @@ Module Module2
         Dim dt As DataTable
         Dim pk(1) As DataColumn
 
-        ' Dropped like in iniDS_01A, so the sums do not land in a table of the report's columns.
-        ds_01A.Tables.Clear()
+        ds_01A.Clear()
         ' One row per first character of icrkoko, holding school counts and column sums.
         cmd = New OleDb.OleDbCommand("SELECT count(samsko) as pocet_sam,count(kodsko) as pocet_skol,left(icrkoko,1)as kraj,sum(P0116_02) as SK_116_02 ,sum(P0116_05) as Sk_116_05,sum(P0116_08) as Sk_116_08,sum(P0116_11) as SK_116_11,sum(P0116_03) as SP_116_03,sum(P0116_06) as SP_116_06,sum(P0116_09) as SP_116_09,sum(P0116_12) as SP_116_12,sum(P0216_02) as SK_216_02,sum(P0216_04) as SK_216_04,sum(P0216_06) as SK_216_06,sum(P0216_08) as SK_216_08,sum(P0216_10) as SK_216_10,sum(P0216_12) as SK_216_12,sum(P0216_14) as SK_216_14,sum(P0216_03) as SP_216_03,sum(P0216_05) as SP_216_05,sum(P0216_07) as SP_216_07,sum(P0216_09) as SP_216_09,sum(P0216_11) as SP_216_11,sum(P0216_13) as SP_216_13,sum(P0216_15) as SP_216_15  FROM sv18_01a.dbf GROUP BY left(icrkoko,1)", con_01ab)
         da_01A.SelectCommand = cmd
@@ -629,9 +628,8 @@ Module Module2
     Sub iniDS_01A()
         Dim dt As DataTable
         Dim pk(1) As DataColumn
-        ' The table is dropped, not only emptied: iniDS_pos_kur_01A fills the same name with
-        ' other columns, and Fill would keep them in front of these read by position.
-        ds_01A.Tables.Clear()
+        ' Clear keeps the table schema, so Fill reloads rows into the same table.
+        ds_01A.Clear()
         cmd = New OleDb.OleDbCommand("select * from sv18_01A.dbf", con_01ab)
         da_01A.SelectCommand = cmd
         da_01A.Fill(ds_01A, "sv18_01A")

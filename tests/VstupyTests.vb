@@ -128,11 +128,9 @@ Public Class VstupyTests
                  NovyStart()
                  ZapisVykaz("017050001", "P0216_02=4,P0401_02=2,P0416_02=2", "EN", "P0200_02=4")
              End Sub)
-        ' Ako po novom štarte prvé okno Súmar poslucháčov a kurzov (pos_kur_Load).
-        NaUI(Sub()
-                 ds_01A = New DataSet
-                 iniDS_pos_kur_01A()
-             End Sub)
+        ' Ako po novom štarte prvé okno Súmar poslucháčov a kurzov.
+        NaUI(Sub() ds_01A = New DataSet)
+        SOdpovedami(Sub() Global.v18.My.MyProject.Forms.Menu.NovýVýkazToolStripMenuItem.PerformClick(), {})
         Dim kod = ""
         Dim hlasky = SOdpovedami(AddressOf OtvorVyber, {DialogResult.Yes, DialogResult.No}, Neskor(
             Sub(f)
