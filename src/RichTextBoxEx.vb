@@ -19,16 +19,19 @@ Public Class RichTextBoxEx
         Dim i As Integer = charFrom
         Dim koniec, dalsi, od, po, stred As Integer
         Dim riadok As String
+        Dim posun As Single = 0
 
         ' Mono: tlačiareň (cups; jej strana nemá výrez) berie jednotku za bod, nie za stotinu palca,
-        ' tak sa kreslenie zmenší; náhľad kreslí aj stranu na šírku na výšku (PageBounds sa
-        ' neotočia), tak sa tam kreslenie otočí. Inak by časť strany padla mimo hárok.
+        ' tak sa kreslenie zmenší; náhľad aj tlač kladú stranu na šírku na hárok na výšku (PageBounds
+        ' sa neotočia), tak sa kreslenie otočí. Otáča sa bez posunu a posunie sa text: posun
+        ' v transformácii tlačiareň pri texte zmenší ešte raz. Inak by časť strany padla mimo hárok.
         Using otocenie As New Drawing2D.Matrix
             If e.Graphics.VisibleClipBounds.IsEmpty Then
                 otocenie.Scale(0.72F, 0.72F)
-            ElseIf e.PageSettings.Landscape AndAlso e.PageBounds.Width < e.PageBounds.Height Then
-                otocenie.Translate(0, e.PageBounds.Height)
+            End If
+            If e.PageSettings.Landscape AndAlso e.PageBounds.Width < e.PageBounds.Height Then
                 otocenie.Rotate(-90)
+                posun = -e.PageBounds.Height
             End If
             e.Graphics.Transform = otocenie
         End Using
@@ -54,7 +57,7 @@ Public Class RichTextBoxEx
                 End If
 
                 If Not measureOnly Then
-                    e.Graphics.DrawString(riadok, Font, Brushes.Black, okraje.Left, y, format)
+                    e.Graphics.DrawString(riadok, Font, Brushes.Black, okraje.Left + posun, y, format)
                 End If
                 y += vyska
                 i = dalsi
