@@ -731,6 +731,9 @@ Public Class jednotkovy
 
             PrintDialog1.Document = PrintDocument1
             If PrintDialog1.ShowDialog = Windows.Forms.DialogResult.OK Then
+                ' Mono's preview leaves its own controller on the document: without this a print after
+                ' a preview never reaches the printer.
+                PrintDocument1.PrintController = New StandardPrintController
                 PrintDocument1.Print()
             End If
 

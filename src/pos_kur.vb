@@ -308,6 +308,9 @@ Public Class pos_kur
         Try
             PrintDialog1.Document = PrintDocument1
             If (PrintDialog1.ShowDialog() = DialogResult.OK) Then
+                ' Mono's preview leaves its own controller on the document: without this a print after
+                ' a preview never reaches the printer.
+                PrintDocument1.PrintController = New StandardPrintController
                 PrintDocument1.Print()
             End If
         Catch ex As Exception
