@@ -64,9 +64,4 @@ Public Class DataTests
              End Sub)
     End Sub
 
-    ' Triedy OleDb z v18 (v testoch je meno System.Data.OleDb dvojznačné).
-    Private Function OleDb(trieda As String, ParamArray argumenty() As Object) As Object
-        Return Activator.CreateInstance(GetType(Global.v18.Menu).Assembly.GetType("System.Data.OleDb." & trieda), argumenty)
-    End Function
-
 End Class

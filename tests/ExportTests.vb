@@ -9,13 +9,11 @@ Public Class ExportTests
         CType(f.AcceptButton, Button).PerformClick()
     End Sub
 
-    ' Číta cez triedy OleDb z v18 (v testoch je meno System.Data.OleDb dvojznačné).
     Private Shared Function Citaj(adresar As String, sql As String) As DataTable
-        Dim typ = Function(t As String) GetType(Global.v18.Menu).Assembly.GetType("System.Data.OleDb." & t)
-        Dim cn As Object = Activator.CreateInstance(typ("OleDbConnection"))
+        Dim cn As Object = OleDb("OleDbConnection")
         cn.ConnectionString = "Provider=Microsoft.ACE.OLEDB.12.0;Data Source=" & adresar & ";Extended Properties=DBASE III;"
-        Dim da As Object = Activator.CreateInstance(typ("OleDbDataAdapter"))
-        da.SelectCommand = Activator.CreateInstance(typ("OleDbCommand"), sql, cn)
+        Dim da As Object = OleDb("OleDbDataAdapter")
+        da.SelectCommand = OleDb("OleDbCommand", sql, cn)
         Dim ds As New DataSet
         da.Fill(ds, "t")
         Return ds.Tables("t")

@@ -85,6 +85,11 @@ Public Module Pomocnik
         Next
     End Sub
 
+    ' Triedy OleDb z v18 (v testoch je meno System.Data.OleDb dvojznačné).
+    Public Function OleDb(trieda As String, ParamArray argumenty() As Object) As Object
+        Return Activator.CreateInstance(GetType(Global.v18.Menu).Assembly.GetType("System.Data.OleDb." & trieda), argumenty)
+    End Function
+
     Private Sub KopirujAdresar(odkial As String, kam As String)
         Directory.CreateDirectory(kam)
         For Each subor In Directory.GetFiles(odkial)

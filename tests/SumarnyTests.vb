@@ -13,8 +13,7 @@ Public Class SumarnyTests
         NaUI(Sub()
                  con_01ab.ConnectionString = con.ConnectionString
                  iniDS_01A() : iniDS_01B() : iniDS_J()
-                 Dim staviac = GetType(Global.v18.Menu).Assembly.GetType("System.Data.OleDb.OleDbCommandBuilder")
-                 Activator.CreateInstance(staviac, da_01A) : Activator.CreateInstance(staviac, da_01B)
+                 OleDb("OleDbCommandBuilder", da_01A) : OleDb("OleDbCommandBuilder", da_01B)
                  PridajSkolu(SKOLA1, "101", "1", 1)
                  PridajSkolu(SKOLA2, "207", "0", 10)
                  PridajJazyk(SKOLA1, "EN", 1) : PridajJazyk(SKOLA1, "DE", 2) : PridajJazyk(SKOLA2, "EN", 10)

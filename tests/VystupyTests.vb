@@ -64,9 +64,7 @@ Public Class VystupyTests
                      Next
                  Next
                  ds_01A.Tables("sv18_01A").Rows.Add(a)
-                 ' OleDbCommandBuilder náhrady z v18.exe (v testoch je toto meno aj v System.Data).
-                 Dim staviac = da_01A.GetType().Assembly.GetType("System.Data.OleDb.OleDbCommandBuilder")
-                 Activator.CreateInstance(staviac, da_01A) : Activator.CreateInstance(staviac, da_01B)
+                 OleDb("OleDbCommandBuilder", da_01A) : OleDb("OleDbCommandBuilder", da_01B)
                  da_01A.Update(ds_01A, "sv18_01A")
                  da_01B.Update(ds_01B, "sv18_01B")
              End Sub)
