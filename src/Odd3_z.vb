@@ -68,49 +68,20 @@ Public Class Odd3_z
             dsNewRow.Item("formaz") = VyberKodsko_z.TBFormaz.Text
             dsNewRow.Item("samsko") = VyberKodsko_z.TBSamsko.Text
             dsNewRow.Item("kodskom") = VyberKodsko_z.TBKodskoPrid.Text
+            '*** P0116 az P0416 nuly, chyby False
+            For i As Integer = 9 To 45
+                dsNewRow(i) = 0
+            Next
+            For i As Integer = 46 To 51
+                dsNewRow(i) = False
+            Next
             dsNewRow.Item("P0301_02") = TB301_02.Text
             dsNewRow.Item("P0302_02") = TB302_02.Text
             dsNewRow.Item("P0303_02") = TB303_02.Text
             dsNewRow.Item("P0304_02") = TB304_02.Text
             dsNewRow.Item("P0305_02") = TB305_02.Text
             dsNewRow.Item("P0316_02") = TB316_02.Text
-            dsNewRow.Item("P0116_02") = 0
-            dsNewRow.Item("P0116_03") = 0
-            dsNewRow.Item("P0116_04") = 0
-            dsNewRow.Item("P0116_05") = 0
-            dsNewRow.Item("P0116_06") = 0
-            dsNewRow.Item("P0116_07") = 0
-            dsNewRow.Item("P0116_08") = 0
-            dsNewRow.Item("P0116_09") = 0
-            dsNewRow.Item("P0116_10") = 0
-            dsNewRow.Item("P0116_11") = 0
-            dsNewRow.Item("P0116_12") = 0
-            dsNewRow.Item("P0216_02") = 0
-            dsNewRow.Item("P0216_03") = 0
-            dsNewRow.Item("P0216_04") = 0
-            dsNewRow.Item("P0216_05") = 0
-            dsNewRow.Item("P0216_06") = 0
-            dsNewRow.Item("P0216_07") = 0
-            dsNewRow.Item("P0216_08") = 0
-            dsNewRow.Item("P0216_09") = 0
-            dsNewRow.Item("P0216_10") = 0
-            dsNewRow.Item("P0216_11") = 0
-            dsNewRow.Item("P0216_12") = 0
-            dsNewRow.Item("P0216_13") = 0
-            dsNewRow.Item("P0216_14") = 0
-            dsNewRow.Item("P0216_15") = 0
-            dsNewRow.Item("P0401_02") = 0
-            dsNewRow.Item("P0401_03") = 0
-            dsNewRow.Item("P0402_02") = 0
-            dsNewRow.Item("P0402_03") = 0
-            dsNewRow.Item("P0416_02") = 0
-            dsNewRow.Item("P0416_03") = 0
-            dsNewRow.Item("CHYBA_KS1") = False
-            dsNewRow.Item("CHYBA_KS2") = False
-            dsNewRow.Item("CHYBA_O1") = False
-            dsNewRow.Item("CHYBA_O2") = False
             dsNewRow.Item("CHYBA_O3") = chybaO3
-            dsNewRow.Item("CHYBA_O4") = False
 
             ds_01A.Tables("sv18_01A").Rows.Add(dsNewRow)
 
