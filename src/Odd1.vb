@@ -173,6 +173,7 @@ Public Class Odd1
             MessageBox.Show("Všetky hodnoty položiek sú nulové, nebude zápis !", "Oznam", MessageBoxButtons.OK, MessageBoxIcon.Asterisk)
             Exit Sub
         End If
+        If maChybuZapisu() Then Exit Sub
         If KontrolaPriebZaver() Then
             If MessageBox.Show("Ešte ste neopravili všetky chyby, chcete vetu zapísať aj s chybami ?", "Chyba", MessageBoxButtons.YesNo, MessageBoxIcon.Question) = Windows.Forms.DialogResult.Yes Then
                 Chyba = True
@@ -248,6 +249,7 @@ Public Class Odd1
         Dim pretoze As Boolean = False
         Dim nanzapisovanie As String
 
+        If maChybuZapisu() Then Exit Sub
         If KontrolaPriebZaverKS() Then
             If MessageBox.Show("Ešte ste neopravili všetky chyby, chcete vetu zapísať aj s chybami ?", "Chyba", MessageBoxButtons.YesNo, MessageBoxIcon.Question) = Windows.Forms.DialogResult.Yes Then
                 pretoze = True
@@ -417,7 +419,33 @@ Public Class Odd1
     Sub mazeErroryO1()
         For Each ctl As Control In Me.Controls
             If TypeOf ctl Is TextBox Or TypeOf ctl Is Label Then ErrorProvider2.SetError(ctl, Nothing)
+            If TypeOf ctl Is TextBox Then ErrorProvider1.SetError(ctl, Nothing)
         Next
+    End Sub
+
+    ' chyby 1.druhu (ErrorProvider1) neumožňujú zápis, bez hlášky
+    Function maChybuZapisu() As Boolean
+        For Each ctl As Control In Me.Controls
+            If TypeOf ctl Is TextBox AndAlso ErrorProvider1.GetError(ctl) <> "" Then Return True
+        Next
+        Return False
+    End Function
+
+    Private Sub TB_Validating(sender As Object, e As System.ComponentModel.CancelEventArgs) Handles _
+        TextBox1.Validating, TextBox2.Validating, TextBox3.Validating, TextBox4.Validating, TextBox5.Validating, _
+        TextBox6.Validating, TextBox7.Validating, TextBox8.Validating, TextBox9.Validating, TextBox10.Validating, _
+        TextBox11.Validating, TextBox141.Validating, TextBox142.Validating, TextBox143.Validating, TextBox144.Validating, _
+        TextBox145.Validating, TextBox146.Validating, TextBox147.Validating, TextBox148.Validating, TextBox149.Validating, _
+        TextBox150.Validating, TextBox151.Validating
+        Dim tb As TextBox = sender
+        If tb.Text.Length > 3 Or Not IsNumeric(tb.Text) Then
+            e.Cancel = True
+            tb.Focus()
+            tb.Select(0, tb.Text.Length)
+            ErrorProvider1.SetError(tb, "Položka môže mať maximálne 3 znaky a musí byť numerická !")
+        Else
+            ErrorProvider1.SetError(tb, Nothing)
+        End If
     End Sub
 
     Function suNuloveTB() As Boolean

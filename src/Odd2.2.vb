@@ -345,6 +345,26 @@ Partial Public Class Odd2
         mazeErroryO2()
     End Sub
 
+    Private Sub TB_Validating(sender As Object, e As System.ComponentModel.CancelEventArgs) Handles TextBox1.Validating,
+            TextBox2.Validating, TextBox3.Validating, TextBox4.Validating, TextBox5.Validating, TextBox6.Validating,
+            TextBox7.Validating, TextBox8.Validating, TextBox9.Validating, TextBox10.Validating, TextBox11.Validating,
+            TextBox12.Validating, TextBox13.Validating, TextBox14.Validating, TextBox141.Validating, TextBox142.Validating,
+            TextBox143.Validating, TextBox144.Validating, TextBox145.Validating, TextBox146.Validating, TextBox147.Validating,
+            TextBox148.Validating, TextBox149.Validating, TextBox150.Validating, TextBox151.Validating, TextBox152.Validating,
+            TextBox153.Validating, TextBox154.Validating
+        Dim tb As TextBox = sender
+        Dim err As String
+        err = "Položka môže mať maximálne 3 znaky a musí byť numerická !"
+        If tb.Text.Length > 3 Or Not IsNumeric(tb.Text) Then
+            e.Cancel = True
+            tb.Focus()
+            tb.Select(0, tb.Text.Length)
+            ErrorProvider1.SetError(tb, err)
+        Else
+            ErrorProvider1.SetError(tb, Nothing)
+        End If
+    End Sub
+
     Private Sub TextBox12_TextChanged(sender As Object, e As EventArgs) Handles TextBox12.TextChanged
 
     End Sub
@@ -373,7 +393,7 @@ Partial Public Class Odd2
         For i = 0 To dvNew_01B.Count - 1
             If Not jeO1O2Nulove(i, 15, 28) Then
                 riadok(0) = dajTextJazyka(dvNew_01B(i)("JAZMZN"))
-                riadok(1) = "0" & (101 + i).ToString()
+                riadok(1) = "0" & (201 + i).ToString()
                 For j = 0 To 13
                     riadok(2 + j) = dvNew_01B(i)(15 + j)
                 Next

@@ -265,7 +265,7 @@ Partial Public Class Odd2
     Public Sub pridajJazykDoGrid(ByVal jazyk)
         DataGridView1.Rows.Add( _
             New Object() _
-                {LabelJazyk.Text, "0" & (100 + dvNew_01B.Count).ToString(), TextBox1.Text, TextBox2.Text, TextBox3.Text, _
+                {LabelJazyk.Text, "0" & (200 + dvNew_01B.Count).ToString(), TextBox1.Text, TextBox2.Text, TextBox3.Text, _
                  TextBox4.Text, TextBox5.Text, TextBox6.Text, TextBox7.Text, TextBox8.Text, TextBox9.Text, TextBox10.Text, TextBox11.Text, TextBox12.Text, TextBox13.Text, TextBox14.Text})
     End Sub
 

@@ -86,7 +86,7 @@ Public Class Odd3_z
             ds_01A.Tables("sv18_01A").Rows.Add(dsNewRow)
 
             da_01A.Update(ds_01A, "sv18_01A")
-            currentRecordIndex = dodajIndexRow01A(VyberKodsko_z.TBkodsko.Text)
+            otvor01A_View()
         Else
             commandUPDATE = "UPDATE sv18_01A SET " &
                 "P0301_02 = ? " &

@@ -161,8 +161,9 @@ Public Class Odd4_z
             ' da_01A's select command.
             da_01A.Update(ds_01A, "sv18_01A")
             ' This re-reads the index of the record just inserted for this school, so a later save
-            ' takes the UPDATE branch instead of adding a second row.
-            currentRecordIndex = dodajIndexRow01A(VyberKodsko_z.TBkodsko.Text)
+            ' takes the UPDATE branch instead of adding a second row, and opens the school's view
+            ' (viewKodsko), so that Naspäť checks the new report.
+            otvor01A_View()
         Else
             commandUPDATE = "UPDATE sv18_01A SET " &
                 "P0401_02 = ? " &

@@ -86,6 +86,38 @@ Public Class Odd1Tests
         Assert.Equal({zoznamy(0), zoznamy(0) - 1, "nemecký jazyk", "0101", 30.0, "30"}, zoznamy)
     End Sub
 
+    ''' <summary>
+    ''' Prázdna položka jazyka a nečíselná v kontrolnom súčte: Validating ich označí a zápis nič
+    ''' nezapíše ani nezavrie okno; opravené sa zapíšu.
+    ''' </summary>
+    <Fact>
+    Sub ChybnaPolozka_ZapisOdmietnuty_OpravenaSaZapise()
+        NaUI(Sub() NovyStart())
+        Dim z As New List(Of Object)
+        Dim hlasky = SOdpovedami(Sub() VyberSkolu().Button1.PerformClick(), {},
+            NaOdd1(Sub(o)
+                o.cmdJazykyZapis.PerformClick()
+                o.cmbJazykyZapis.SelectedItem = "anglický jazyk"
+                Zadaj(o, 1, 2, 20, 5)
+                Pomocnik.Zadaj(o.TextBox2, "")
+                o.cmdZapis.PerformClick()
+                z.AddRange({o.ErrorProvider1.GetError(o.TextBox2), dodajIndexRow01A("017050003"), o.Visible})
+                Pomocnik.Zadaj(o.TextBox2, "20")
+                o.cmdZapis.PerformClick()
+                Zadaj(o, 141, 2, 20, 5)
+                Pomocnik.Zadaj(o.TextBox141, "x")
+                o.cmdZapisKS.PerformClick()
+                z.Add(o.ErrorProvider1.GetError(o.TextBox141))
+                Pomocnik.Zadaj(o.TextBox141, "2")
+                o.cmdZapisKS.PerformClick()
+                o.cmdCancel.PerformClick()
+            End Sub))
+        Dim err = "Položka môže mať maximálne 3 znaky a musí byť numerická !"
+        Assert.Equal({err, -1, True, err}, z)
+        Assert.Equal({"Kontrolný súčet oddielu I. bol zapísaný !"}, hlasky)
+        Assert.Equal(20.0, ds_01B.Tables("sv18_01B").Rows(dodajIndexRow01B("017050003", "EN"))("P0100_03"))
+    End Sub
+
     ''' <summary>kontrolujRiadokOdd1 cez kontrolujOdd1 / kontrolujKS1: pravidlá riadku a súčty stĺpcov.</summary>
     <Fact>
     Sub Kontroly_RiadokKontrolnySucetASuctyStlpcov()

@@ -116,6 +116,38 @@ Public Class Odd2Tests
         Assert.True(zatvorene)
     End Sub
 
+    ''' <summary>
+    ''' Prázdna položka jazyka a nečíselná v kontrolnom súčte: Validating ich označí a zápis nič
+    ''' nezapíše ani nezavrie okno; opravené sa zapíšu a jazyk má v gride riadok 0201.
+    ''' </summary>
+    <Fact>
+    Sub ChybnaPolozka_ZapisOdmietnuty_OpravenaSaZapise()
+        NaUI(Sub() NovyStart())
+        Dim z As New List(Of Object)
+        Dim hlasky = OtvorOdd2(Sub(f)
+                                   f.cmdJazykyZapis.PerformClick()
+                                   f.cmbJazykyZapis.SelectedItem = "francúzsky jazyk"
+                                   Vypln(f, 1, "2 20 1 8 0 0 1 6 0 0 0 0 1 3")
+                                   Zadaj(f.TextBox1, "")
+                                   f.cmdZapis.PerformClick()
+                                   z.AddRange({f.ErrorProvider1.GetError(f.TextBox1), dodajIndexRow01A("017050003"), f.Visible})
+                                   Zadaj(f.TextBox1, "2")
+                                   f.cmdZapis.PerformClick()
+                                   z.Add(f.DataGridView1.Rows(0).Cells(1).Value)
+                                   Vypln(f, 141, "2 20 1 8 0 0 1 6 0 0 0 0 1 3")
+                                   Zadaj(f.TextBox141, "x")
+                                   f.cmdZapisKS.PerformClick()
+                                   z.Add(f.ErrorProvider1.GetError(f.TextBox141))
+                                   Zadaj(f.TextBox141, "2")
+                                   f.cmdZapisKS.PerformClick()
+                                   f.cmdCancel.PerformClick()
+                               End Sub, {})
+        Dim err = "Položka môže mať maximálne 3 znaky a musí byť numerická !"
+        Assert.Equal({err, -1, True, "0201", err}, z)
+        Assert.Equal({"Kontrolný súčet oddielu II. bol zapísaný !"}, hlasky)
+        Assert.Equal(2.0, ds_01B.Tables("sv18_01B").Rows(dodajIndexRow01B("017050003", "FR"))("P0200_02"))
+    End Sub
+
     ''' <summary>s2 &gt; s3 ... s14 &gt; s15 v oboch riadkoch a súčty stĺpcov gridu proti kontrolnému súčtu.</summary>
     <Fact>
     Sub KontrolujOdd2_KontrolujKS2_Pravidla()

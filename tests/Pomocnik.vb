@@ -90,6 +90,13 @@ Public Module Pomocnik
         Return Activator.CreateInstance(GetType(Global.v18.Menu).Assembly.GetType("System.Data.OleDb." & trieda), argumenty)
     End Function
 
+    ''' <summary>Napíše text do poľa a odíde z neho ako Tab (spustí Validating).</summary>
+    Public Sub Zadaj(tb As TextBox, text As String)
+        tb.Focus()
+        tb.Text = text
+        tb.FindForm().SelectNextControl(tb, True, True, True, True)
+    End Sub
+
     Private Sub KopirujAdresar(odkial As String, kam As String)
         Directory.CreateDirectory(kam)
         For Each subor In Directory.GetFiles(odkial)

@@ -12,14 +12,16 @@ Public Class VstupyTests
     End Sub
 
     ''' <summary>
-    ''' Škola kódom (neznámy kód odmietnutý, Nová škola vyčistí výber), nový oddiel IV, potom jeho
-    ''' oprava: nesprávny 0416 sa zapíše len na Áno, s chyba_o4; Naspäť bez jazyka a Nie výkaz vymaže.
+    ''' Škola kódom (neznámy kód odmietnutý, Nová škola vyčistí výber), nový oddiel IV: Naspäť sa
+    ''' pýta na jazyky a Áno nechá okno otvorené; potom oprava: nesprávny 0416 sa zapíše len na Áno,
+    ''' s chyba_o4; Naspäť bez jazyka a Nie výkaz vymaže.
     ''' </summary>
     <Fact>
     Sub VyberSkoly_Kodom_OddielIVNovyAOpraveny_NaspatVymaze()
         NaUI(Sub() NovyStart())
         Dim z As New List(Of String)
-        SOdpovedami(AddressOf OtvorVyber, {}, Neskor(
+        Dim bezJazyka = "Ešte ste nezapísali ani jeden jazyk chcete opraviť (Áno) alebo vymazať celý výkaz (Nie) ?"
+        Assert.Equal({bezJazyka}, SOdpovedami(AddressOf OtvorVyber, {DialogResult.Yes}, Neskor(
             Sub(f)
                 If TypeOf f Is Global.v18.VyberKodsko_z Then
                     Dim v = DirectCast(f, Global.v18.VyberKodsko_z)
@@ -34,12 +36,14 @@ Public Class VstupyTests
                     v.Button4.PerformClick()
                     z.Add(Riadok01A("017050003"))
                     v.CancelButon.PerformClick()
+                    z.Add(v.Visible)
+                    v.Close()
                 Else
                     Dim o = DirectCast(f, Global.v18.Odd4_z)
                     Vypln(o, "12", "5", "3", "1", "15", "6")
                     o.OkButon.PerformClick()
                 End If
-            End Sub))
+            End Sub)))
         Dim hlasky = SOdpovedami(AddressOf OtvorVyber, {DialogResult.No, DialogResult.Yes, DialogResult.No}, Neskor(
             Sub(f)
                 If TypeOf f Is Global.v18.VyberKodsko_z Then
@@ -57,12 +61,33 @@ Public Class VstupyTests
                     o.OkButon.PerformClick()
                 End If
             End Sub))
-        Assert.Equal({"||True", "Kód školy sa nenašiel v číselníku", "207|0|", "1||12,5,3,1,15,6,False", "12|15",
+        Assert.Equal({"||True", "Kód školy sa nenašiel v číselníku", "207|0|", "1||12,5,3,1,15,6,False", "True", "12|15",
                       "Riadok 0416_02 sa nerovná súčtu 0401_02+0402_02 !|1||12,5,3,1,15,6,False",
                       "1||12,5,3,1,16,6,True"}, z)
         Assert.Equal({"Ešte ste neopravili všetky chyby, chcete vetu zapisať aj s chybami ?",
                       "Ešte ste neopravili všetky chyby, chcete vetu zapisať aj s chybami ?",
-                      "Ešte ste nezapísali ani jeden jazyk chcete opraviť (Áno) alebo vymazať celý výkaz (Nie) ?"}, hlasky)
+                      bezJazyka}, hlasky)
+        Assert.Equal(0, Subor("sv18_01A").Rows.Count)
+    End Sub
+
+    <Fact>
+    Sub Naspat_NovyVykazLenOddielIII_NieVymaze()
+        NaUI(Sub() NovyStart())
+        Dim hlasky = SOdpovedami(AddressOf OtvorVyber, {DialogResult.No}, Neskor(
+            Sub(f)
+                If TypeOf f Is Global.v18.VyberKodsko_z Then
+                    Dim v = DirectCast(f, Global.v18.VyberKodsko_z)
+                    Zadaj(v.TBkodsko, "017050005")
+                    Zadaj(v.TBSamsko, "1")
+                    v.Button3.PerformClick()
+                    v.CancelButon.PerformClick()
+                Else
+                    Dim o = DirectCast(f, Global.v18.Odd3_z)
+                    o.TB301_02.Text = "2" : o.TB316_02.Text = "2"
+                    o.OkButon.PerformClick()
+                End If
+            End Sub))
+        Assert.Equal({"Ešte ste nezapísali povinný Oddiel 4, chcete sa vrátiť (Áno) alebo vymazať celý výkaz (Nie) ?"}, hlasky)
         Assert.Equal(0, Subor("sv18_01A").Rows.Count)
     End Sub
 
@@ -84,7 +109,7 @@ Public Class VstupyTests
                     Zadaj(v.TBKodskoPrid, "000699942")
                     v.Button4.PerformClick()
                     z.Add(Riadok01A("017050002"))
-                    v.CancelButon.PerformClick()
+                    v.Close()
                 Else
                     Dim o = DirectCast(f, Global.v18.Odd4_z)
                     Vypln(o, "2", "1", "0", "0", "2", "1")
@@ -96,7 +121,7 @@ Public Class VstupyTests
                 Dim v = DirectCast(f, Global.v18.VyberKodsko_z)
                 Zadaj(v.TBkodsko, "017050002")
                 z.Add(v.TBSamsko.Text & "|" & v.TBKodskoPrid.Text)
-                v.CancelButon.PerformClick()
+                v.Close()
             End Sub))
         Assert.Equal({"017050002|0|", "Ak škola nie je samostatná vyplňte kód školy",
                       "Kód školy sa nenašiel v číselníku prid", "0|000699942|2,1,0,0,2,1,False", "0|000699942"}, z)
@@ -261,13 +286,6 @@ Public Class VstupyTests
     Private Sub OtvorVyber()
         Global.v18.My.MyProject.Forms.Menu.ZápisToolStripMenuItem.Enabled = True
         Global.v18.My.MyProject.Forms.Menu.ZápisToolStripMenuItem.PerformClick()
-    End Sub
-
-    ''' <summary>Napíše text do poľa a odíde z neho ako Tab (spustí Validating).</summary>
-    Private Sub Zadaj(tb As TextBox, text As String)
-        tb.Focus()
-        tb.Text = text
-        tb.FindForm().SelectNextControl(tb, True, True, True, True)
     End Sub
 
     Private Sub Vypln(o As Global.v18.Odd4_z, ParamArray h() As String)
