@@ -22,14 +22,17 @@ Public Class RichTextBoxEx
         Dim posun As Single = 0
 
         ' Mono: tlačiareň (cups; jej strana nemá výrez) berie jednotku za bod, nie za stotinu palca,
-        ' tak sa kreslenie zmenší; náhľad aj tlač kladú stranu na šírku na hárok na výšku (PageBounds
-        ' sa neotočia), tak sa kreslenie otočí. Otáča sa bez posunu a posunie sa text: posun
-        ' v transformácii tlačiareň pri texte zmenší ešte raz. Inak by časť strany padla mimo hárok.
+        ' tak sa kreslenie zmenší. Náhľad kladie každú stranu na obrázok na výšku (PageBounds sa
+        ' neotočia) a tlač na hárok podľa DefaultPageSettings dokumentu, nie podľa strany z
+        ' QueryPageSettings: strana na šírku na hárku na výšku sa otočí. Otáča sa bez posunu a posunie
+        ' sa text: posun v transformácii tlačiareň pri texte zmenší ešte raz. Inak by časť strany padla
+        ' mimo hárok.
+        Dim tlac As Boolean = e.Graphics.VisibleClipBounds.IsEmpty
         Using otocenie As New Drawing2D.Matrix
-            If e.Graphics.VisibleClipBounds.IsEmpty Then
+            If tlac Then
                 otocenie.Scale(0.72F, 0.72F)
             End If
-            If e.PageSettings.Landscape AndAlso e.PageBounds.Width < e.PageBounds.Height Then
+            If e.PageSettings.Landscape AndAlso e.PageBounds.Width < e.PageBounds.Height AndAlso Not (tlac AndAlso harokNaSirku()) Then
                 otocenie.Rotate(-90)
                 posun = -e.PageBounds.Height
             End If
@@ -65,6 +68,17 @@ Public Class RichTextBoxEx
         End Using
 
         Return i
+    End Function
+
+    ''' <summary>
+    ''' Hárok tlače na šírku: DefaultPageSettings dokumentu (PrintDocument) formulára, ktorý text tlačí.
+    ''' </summary>
+    Private Function harokNaSirku() As Boolean
+        Dim formular As Form = FindForm()
+        For Each pole As Reflection.FieldInfo In formular.GetType().GetFields(Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic)
+            If pole.FieldType Is GetType(PrintDocument) Then Return CType(pole.GetValue(formular), PrintDocument).DefaultPageSettings.Landscape
+        Next
+        Return False
     End Function
 
     ''' <summary>Koniec behu tlače: medzi stranami sa nič neuchováva, niet čo uvoľniť.</summary>

@@ -391,6 +391,7 @@ Public Class analyticky
             PageSetupDialog1.PageSettings = NastavenieStrankyPreTlac
 
             PageSetupDialog1.ShowDialog()
+            PrintDocument1.DefaultPageSettings = NastavenieStrankyPreTlac
         Catch ex As Exception
             MessageBox.Show(ex.Message)
         End Try

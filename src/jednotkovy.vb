@@ -686,10 +686,15 @@ Public Class jednotkovy
     End Sub
     ''' <summary>
     ''' Mono validates every control when a form closes, so the empty or unknown code in TBkodsko
-    ''' would cancel Naspäť and the window's close box. Closing never depends on the code.
+    ''' would cancel Naspäť and the window's close box. Closing never depends on the code, and the
+    ''' focus and mark that this check left in TBkodsko go back to how the form first opens.
     ''' </summary>
     Private Sub jednotkovy_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
         e.Cancel = False
+        TBkodsko.CausesValidation = False
+        rbPodlaKodu.Select()
+        TBkodsko.CausesValidation = True
+        ErrorProvider1.SetError(TBkodsko, Nothing)
     End Sub
     Private Sub refreshAll()
         TBFormaz.Text = ""
@@ -720,6 +725,7 @@ Public Class jednotkovy
             ' The dialog edits NastavenieStrankyPreTlac in place.
             PageSetupDialog1.PageSettings = NastavenieStrankyPreTlac
             PageSetupDialog1.ShowDialog()
+            PrintDocument1.DefaultPageSettings = NastavenieStrankyPreTlac
 
         Catch ex As Exception
             MessageBox.Show(ex.Message)

@@ -297,6 +297,7 @@ Public Class pos_kur
             ' are kept the next time it opens.
             PageSetupDialog1.PageSettings = NastavenieStrankyPreTlac
             PageSetupDialog1.ShowDialog()
+            PrintDocument1.DefaultPageSettings = NastavenieStrankyPreTlac
         Catch ex As Exception
             MessageBox.Show(ex.Message)
         End Try

@@ -520,6 +520,7 @@ Public Class protokol
 
             PageSetupDialog1.PageSettings = NastavenieStrankyPreTlac
             PageSetupDialog1.ShowDialog()
+            PrintDocument1.DefaultPageSettings = NastavenieStrankyPreTlac
 
         Catch ex As Exception
 

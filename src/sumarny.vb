@@ -34,6 +34,7 @@ Public Class sumarny
         Try
             PageSetupDialog1.PageSettings = NastavenieStrankyPreTlac
             PageSetupDialog1.ShowDialog()
+            PrintDocument1.DefaultPageSettings = NastavenieStrankyPreTlac
         Catch exp As Exception
             MessageBox.Show(exp.Message)
 

@@ -129,22 +129,35 @@ Public Class VystupyTests
         Assert.Equal({"okres,102,Bratislava II"}, Subor("kriteria_j.txt"))
     End Sub
 
+    ''' <summary>
+    ''' Výkaz podľa kódu, Naspäť a tá istá položka znova: okno bez značky chyby pustí výber podľa
+    ''' kritérií aj výkaz podľa iného kódu.
+    ''' </summary>
     <Fact>
-    Public Sub Jednotkovy_PodlaKodu()
+    Public Sub Jednotkovy_PodlaKodu_DvakratZPonuky()
         NovyStart()
         DveSkoly()
-        Dim text As String = Nothing
-        Spusti(Menu.PodľaKODSKOToolStripMenuItem, {}, Sub(f)
-                                                          Dim j = DirectCast(f, jednotkovy)
-                                                          j.rbPodlaKodu.Checked = True
-                                                          j.TBkodsko.Focus() : j.TBkodsko.Text = "017050002" : j.cmdUrobZostavu.Focus()
-                                                          j.cmdUrobZostavu.PerformClick()
-                                                          text = j.RichTextBoxEx1.Text
-                                                          j.cmdNaspat.PerformClick()
-                                                      End Sub)
-        Assert.Contains("NÁZOV  :Jazyková škola pri Gymnáziu Jura Hronca", text)
-        Assert.Contains("PRIDRUŽENÁ k (názov a adresa školy) :Gymnázium Jura Hronca, Bratislava, Novohradská 3, 821 09", text)
-        Assert.Contains("│anglický jazyk                 │  0100 │        1│       10│        4│", text)
+        Dim texty As New List(Of String)
+        Dim znova As String = Nothing
+        For Each kod In {"017050002", "017050001"}
+            Spusti(Menu.PodľaKODSKOToolStripMenuItem, {}, Sub(f)
+                                                              Dim j = DirectCast(f, jednotkovy)
+                                                              If texty.Count = 1 Then
+                                                                  j.rbPodlaKriterii.Focus()
+                                                                  znova = j.ErrorProvider1.GetError(j.TBkodsko) & "|" & j.ActiveControl.Name
+                                                              End If
+                                                              j.rbPodlaKodu.Checked = True
+                                                              j.TBkodsko.Focus() : j.TBkodsko.Text = kod : j.cmdUrobZostavu.Focus()
+                                                              j.cmdUrobZostavu.PerformClick()
+                                                              texty.Add(j.RichTextBoxEx1.Text)
+                                                              j.cmdNaspat.PerformClick()
+                                                          End Sub)
+        Next
+        Assert.Contains("NÁZOV  :Jazyková škola pri Gymnáziu Jura Hronca", texty(0))
+        Assert.Contains("PRIDRUŽENÁ k (názov a adresa školy) :Gymnázium Jura Hronca, Bratislava, Novohradská 3, 821 09", texty(0))
+        Assert.Contains("│anglický jazyk                 │  0100 │        1│       10│        4│", texty(0))
+        Assert.Equal("|rbPodlaKriterii", znova)
+        Assert.Contains("NÁZOV  :Štátna jazyková škola", texty(1))
     End Sub
 
     <Fact>
