@@ -51,8 +51,8 @@ Public Class Menu
         da_01A.SelectCommand = cmd
         da_01A.Fill(ds_01ABJ, "sv18_01A")
         tb = ds_01ABJ.Tables("sv18_01A")
+        ReDim dc(0)
         dc(0) = tb.Columns("kodsko")
-        ReDim dc(1)
         tb.PrimaryKey = dc
 
         '*** file jazmzn.dbf
@@ -104,7 +104,12 @@ Public Class Menu
                     '*** file register.dbf
                     cmd = New OleDbCommand("select datzan as datzan,kodsko as kodsko,kodskom as kodskom,icrkoko as icrkoko,druhsk as druhsk ,zriadz as zriadz,formaz as formaz, psc as psc,nazovo as nazovo,adruli as adruli, adrobe as adrobe,kodsko & ' , ' & nazovo & ', ' & adruli & ', ' & adrobe AS citaj from register.dbf order by kodsko", con_register)
                     da_reg.SelectCommand = cmd
-                    da_reg.Fill(ds_01ABJ, "register")
+                    ' A folder without register.dbf gets the dialog again.
+                    Try
+                        da_reg.Fill(ds_01ABJ, "register")
+                    Catch ex As Exception
+                        Continue While
+                    End Try
                     Console.WriteLine("V menu naplnil dataset tabulkou REGISTER")
                     blebus = True
                     blebu = True

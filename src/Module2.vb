@@ -171,7 +171,9 @@ Module Module2
         Dim dt As DataTable
         Dim pk(1) As DataColumn
 
-        ds_01A.Clear()
+        ' Reset, not Clear: after iniDS_01A the table keeps its key on kodsko, which the grouped
+        ' rows below leave empty.
+        ds_01A.Reset()
         ' One row per first character of icrkoko, holding school counts and column sums.
         cmd = New OleDb.OleDbCommand("SELECT count(samsko) as pocet_sam,count(kodsko) as pocet_skol,left(icrkoko,1)as kraj,sum(P0116_02) as SK_116_02 ,sum(P0116_05) as Sk_116_05,sum(P0116_08) as Sk_116_08,sum(P0116_11) as SK_116_11,sum(P0116_03) as SP_116_03,sum(P0116_06) as SP_116_06,sum(P0116_09) as SP_116_09,sum(P0116_12) as SP_116_12,sum(P0216_02) as SK_216_02,sum(P0216_04) as SK_216_04,sum(P0216_06) as SK_216_06,sum(P0216_08) as SK_216_08,sum(P0216_10) as SK_216_10,sum(P0216_12) as SK_216_12,sum(P0216_14) as SK_216_14,sum(P0216_03) as SP_216_03,sum(P0216_05) as SP_216_05,sum(P0216_07) as SP_216_07,sum(P0216_09) as SP_216_09,sum(P0216_11) as SP_216_11,sum(P0216_13) as SP_216_13,sum(P0216_15) as SP_216_15  FROM sv18_01a.dbf GROUP BY left(icrkoko,1)", con_01ab)
         da_01A.SelectCommand = cmd
@@ -222,7 +224,7 @@ Module Module2
 
         ' With no such language the array still has one element, so callers can index element 0.
         If i = -1 Then
-            ReDim Preserve poleObsadeneJazyky(0)
+            ReDim poleObsadeneJazyky(0)
         End If
 
 
@@ -634,8 +636,8 @@ Module Module2
         da_01A.SelectCommand = cmd
         da_01A.Fill(ds_01A, "sv18_01A")
         dt = ds_01A.Tables("sv18_01A")
+        ReDim pk(0)
         pk(0) = dt.Columns("kodsko")
-        ReDim pk(1)
         dt.PrimaryKey = pk
         ' Needs the school code to be set already, because the view filter is built from it.
         otvor01A_View()
@@ -651,9 +653,9 @@ Module Module2
         da_01B.SelectCommand = cmd
         da_01B.Fill(ds_01B, "sv18_01B")
         dt = ds_01B.Tables("sv18_01B")
+        ReDim pk(1)
         pk(0) = dt.Columns("kodsko")
         pk(1) = dt.Columns("jazmzn")
-        ReDim pk(1)
         dt.PrimaryKey = pk
         otvor01B_View()
     End Sub

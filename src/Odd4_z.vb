@@ -344,7 +344,7 @@ Public Class Odd4_z
     Private Function zaverecnaKontrola()
         Dim _control As Control
 
-        If ErrorProvider1.GetError(TB416_02) <> "" Or ErrorProvider1.GetError(TB416_02) <> "" Then
+        If ErrorProvider1.GetError(TB416_02) <> "" Or ErrorProvider1.GetError(TB416_03) <> "" Then
             If MessageBox.Show("Chcete zapísať vetu aj s chybami kontrolného súčtu?", "Chyba",
                          MessageBoxButtons.YesNo, MessageBoxIcon.Question) = Windows.Forms.DialogResult.Yes Then
                 ErrorProvider1.SetError(TB416_02, Nothing)

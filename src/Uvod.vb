@@ -33,6 +33,7 @@ Public Class Uvod
         Dim strErrorMessage As String = "Chybne zadaný rok !"
 
         If Val(TBRok.Text) < 2010 Or TBRok.Text.Length <> 4 Then
+            e.Cancel = True
             TBRok.Focus()
             TBRok.Select(0, TBRok.Text.Length)
             ErrorProvider1.SetError(TBRok, strErrorMessage)
@@ -49,7 +50,8 @@ Public Class Uvod
 
         Dim strErrorMessage As String = "Chybne zadaný mesiac !"
 
-        If Val(TBMesiac.Text) < 1 Or Val(TBMesiac.Text) > 12 Or TBMesiac.Text.Length > 2 Then
+        If Not IsNumeric(TBMesiac.Text) Or Val(TBMesiac.Text) < 1 Or Val(TBMesiac.Text) > 12 Or TBMesiac.Text.Length > 2 Then
+            e.Cancel = True
             TBMesiac.Focus()
             TBMesiac.Select(0, TBMesiac.Text.Length)
             ErrorProvider1.SetError(TBMesiac, strErrorMessage)
@@ -87,11 +89,17 @@ Public Class Uvod
             FileClose(1)
             My.Forms.Menu.Show()
         Else
+            e.Cancel = True
             TBHeslo.Focus()
             TBHeslo.Select(0, TBHeslo.Text.Length)
             ErrorProvider1.SetError(TBHeslo, strErrorMessage)
         End If
 
+    End Sub
+
+    ' Closing the window does not wait for a valid year, month or password.
+    Private Sub Uvod_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
+        e.Cancel = False
     End Sub
 
     Private Sub CancelButon_Click(sender As Object, e As EventArgs)

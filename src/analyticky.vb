@@ -210,6 +210,8 @@ Public Class analyticky
         rrr = ""
         retKriteria = "Zoznam kritérií :"
         iParam = 0
+        ' A missing file counts as an empty one.
+        If Not IO.File.Exists(nazovSuboru & "\kriteria_a.txt") Then Return ""
         FileOpen(1, nazovSuboru & "\kriteria_a.txt", OpenMode.Input)
         While Not EOF(1)
             riadok = LineInput(1) 'cita dokedy neda vsetko riadky 

@@ -165,12 +165,11 @@ Public Class export
         cvnazov = cvfilename.Substring(cvmiesto + 1)
         cvfilename = cvfilename.Remove(cvmiesto)
 
-        ' File.Copy below does not overwrite, so any existing file is removed first. This runs
-        ' before the template check, so the chosen file is gone even if the template turns out to
-        ' be missing.
-        File.Delete(cvfilename + "\" + cvnazov) 'vymazanie suboru
-
         If File.Exists(workdir + "\VZOR_01A.dbf") Then   'nakopirovanie vzorovej tabulky zo startup adresaru
+
+            ' File.Copy below does not overwrite, so any existing file is removed first, once the
+            ' template is known to be there.
+            File.Delete(cvfilename + "\" + cvnazov) 'vymazanie suboru
 
             ' The template copy gives the output file its column layout. Filling from it below
             ' yields an empty table whose columns NewRow uses.
@@ -311,12 +310,10 @@ Public Class export
         cvnazov = cvfilename.Substring(cvmiesto + 1)
         cvfilename = cvfilename.Remove(cvmiesto)
 
-        ' File.Copy below does not overwrite, so any existing file is removed first, also before
-        ' the template check.
-        File.Delete(cvfilename + "\" + cvnazov) 'vymazanie suboru
-
         If File.Exists(workdir + "\VZOR_01B.dbf") Then   'nakopirovanie vzorovej tabulky zo startup adresaru
 
+            ' File.Copy below does not overwrite, so any existing file is removed first.
+            File.Delete(cvfilename + "\" + cvnazov) 'vymazanie suboru
             File.Copy(workdir + "\VZOR_01B.dbf", cvfilename + "\" + cvnazov)
 
         Else

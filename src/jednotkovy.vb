@@ -72,8 +72,8 @@ Public Class jednotkovy
         TBFormaz.Text = dv_01A(0).Item("formaz")
         TBSamsko.Text = dv_01A(0).Item("samsko")
         ' kodskom is shown only for a school with samsko 0, in line with the header's meaning of
-        ' 0.
-        If dv_01A(0).Item("samsko") = 0 Then TBKodskoPrid.Text = dv_01A(0).Item("kodskom")
+        ' 0; any other school leaves the box empty.
+        If dv_01A(0).Item("samsko") = 0 Then TBKodskoPrid.Text = dv_01A(0).Item("kodskom") Else TBKodskoPrid.Text = ""
     End Sub
     Public Sub otvorO1B_View(where)
         dvNew_01A.Table = ds_jednotkovy.Tables("sv18_01A")
@@ -590,7 +590,7 @@ Public Class jednotkovy
     ''' criterion. Values of one category are OR-ed and the categories are AND-ed. For example, the
     ''' lines okres 101, okres 102 and prevádzkár 1 give "(icrkoko='101'or icrkoko='102') and
     ''' (zriadz='1')". A line with fewer than three fields throws at pole(2), and a missing file
-    ''' throws out of FileOpen.
+    ''' gives no filter.
     ''' </summary>
     Function urobWhere()
         Dim s As String
@@ -607,6 +607,8 @@ Public Class jednotkovy
         where_full = ""
         ' retKriteria is rebuilt on each call and appended after the footer of the report.
         retKriteria = vbCrLf & vbCrLf & vbCrLf & vbCrLf & "Zoznam kritérií :" & vbCrLf & vbCrLf
+        ' A missing file counts as an empty one.
+        If Not IO.File.Exists(put & "\kriteria_j.txt") Then Return ""
         FileOpen(1, put & "\kriteria_j.txt", OpenMode.Input)
         Do Until EOF(1)
             ret = LineInput(1)

@@ -105,7 +105,7 @@ Public Class kriteria
         End If
     End Sub
 
-    Public Sub Swap(ByRef a As Object, ByVal b As Object)
+    Public Sub Swap(ByRef a As Object, ByRef b As Object)
         Dim t As Integer
         t = a
         a = b
@@ -165,8 +165,8 @@ Public Class kriteria
     End Sub
 
     ''' <summary>
-    ''' This appends every checked item to the grid without checking for rows already there. Items
-    ''' stay checked, so pressing Zapíš again adds them twice.
+    ''' This appends every checked item to the grid without checking for rows already there.
+    ''' cmdZapis_Click unchecks them afterwards, so pressing Zapíš again does not add them twice.
     ''' </summary>
     Private Sub VyberZCiselnika()
         Dim i As Integer
@@ -292,6 +292,8 @@ Public Class kriteria
 
     Private Sub cmdZapis_Click(sender As Object, e As EventArgs) Handles cmdZapis.Click
         VyberZCiselnika()
+        ' The items are in the grid now, so a second Zapíš does not add them again.
+        cmdOdznac_Click(sender, e)
         Zapis()
     End Sub
 

@@ -154,6 +154,8 @@ Public Class pos_kur
         Dim strFinal As String = ""
         retKriteria = "Zoznam kritérií :"
 
+        ' A missing file counts as an empty one.
+        If Not IO.File.Exists(cesta + "\kriteria_a.txt") Then Return ""
         FileOpen(1, cesta + "\kriteria_a.txt", OpenMode.Input)
         Do While Not EOF(1) ' Loop until end of file.
             strBuff = LineInput(1) ' Read all data from line.

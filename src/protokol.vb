@@ -421,7 +421,7 @@ Public Class protokol
         Dim cesta As String
 
         OpenFileDialog1.Filter = "Textové súbory (*.rtf)|*.rtf"
-        OpenFileDialog1.ShowDialog()
+        If OpenFileDialog1.ShowDialog() <> Windows.Forms.DialogResult.OK Then Exit Sub
         If OpenFileDialog1.FileName = "" Then Exit Sub
         cesta = OpenFileDialog1.FileName
         ' LoadFile with only a path reads the file as RTF.
@@ -435,7 +435,7 @@ Public Class protokol
         Dim bodka As Integer
 
         SaveFileDialog1.Filter = "Textové súbory (*.rtf)|*.rtf"
-        SaveFileDialog1.ShowDialog()
+        If SaveFileDialog1.ShowDialog() <> Windows.Forms.DialogResult.OK Then Exit Sub
 
         If SaveFileDialog1.FileName = "" Then Exit Sub
 
@@ -545,7 +545,7 @@ Public Class protokol
         Dim poleS1(10), poleS2(13) As Int32
         Dim pozVstup As Int32
 
-        Dim poleKodskoLost() As String
+        Dim poleKodskoLost(-1) As String
 
         ' Built from the control's font before the text is reset, so the underline keeps the face
         ' and size the control had then (Mono's SelectionFont throws on a box never selected in).
@@ -757,7 +757,7 @@ Public Class protokol
         RichTextBoxEx1.Text += "Výpis chýbajúcich výkazov" & vbNewLine & vbNewLine
 
         ' A school counts as missing when it is in the register but has no sv18_01A row. If the
-        ' register query returned no rows, poleKodskoLost stays Nothing and UBound throws here.
+        ' register query returned no rows, poleKodskoLost stays empty and the loop does not run.
         For j = 0 To UBound(poleKodskoLost)
 
             ' Takes kodsko back from the start of the register line, so kodsko must be exactly 9

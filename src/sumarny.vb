@@ -94,7 +94,7 @@ Public Class sumarny
         RichTextBoxEx1.Text = ""
 
         ' This must run before urobHlavickuO1, because it also fills retKriteria, which the header
-        ' prints. A missing criteria file throws inside it, and nothing here catches that.
+        ' prints. A missing criteria file gives no filter, as an empty one does.
         kriteria = urobWhere()
         ' A non-empty filter with no matching schools stops the run. An empty filter needs the
         ' user's confirmation, and then stops only if the table has no rows at all.
@@ -390,6 +390,8 @@ Public Class sumarny
         kriteriaFinal = ""
 
         retKriteria = "Zoznam kritérií :"
+        ' A missing file counts as an empty one.
+        If Not IO.File.Exists(path & "\kriteria_s.txt") Then Return ""
         FileOpen(1, path & "\kriteria_s.txt", OpenMode.Input)
         Do Until EOF(1)
             buf = LineInput(1)

@@ -6,6 +6,7 @@ Public Class DataTests
         Assert.Equal({"sv18_01B", "sv18_01A", "JAZMZN", "register", "icrkoko", "zriadz", "forma"},
                      ds_01ABJ.Tables.Cast(Of DataTable).Select(Function(t) t.TableName))
         Assert.Equal("01A_REG", ds_01ABJ.Relations(0).RelationName)
+        Assert.Equal({"KODSKO"}, ds_01ABJ.Tables("sv18_01A").PrimaryKey.Select(Function(c) c.ColumnName))
         Assert.Equal(10, ds_01ABJ.Tables("register").Rows.Count)
         Assert.Equal(7, dvNew_reg_dot.Count)
         Assert.Equal("DE  - nemecký jazyk", ds_01ABJ.Tables("JAZMZN").Select("KOD_POLOZ='DE'")(0)("citaj"))
@@ -47,8 +48,10 @@ Public Class DataTests
                  cmd.ExecuteNonQuery()
                  con_01ab.Close()
 
-                 iniDS_01A()
+                 iniDS_01A() : iniDS_01B()
                  Dim t = ds_01A.Tables("sv18_01A")
+                 Assert.Equal({"KODSKO"}, t.PrimaryKey.Select(Function(c) c.ColumnName))
+                 Assert.Equal({"KODSKO", "JAZMZN"}, ds_01B.Tables("sv18_01B").PrimaryKey.Select(Function(c) c.ColumnName))
                  Assert.Equal(2, t.Rows.Count)
                  Assert.Equal(6.0, t.Rows(0)("P0116_02"))
                  Assert.True(t.Rows(0)("CHYBA_KS1"))

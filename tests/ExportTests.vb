@@ -73,11 +73,15 @@ Public Class ExportTests
         Assert.Equal({"Súbor VZOR_01A.dbf sa nenachádza v adresári " & Adresar & " doplňte ho z inštalácie !"}, Spusti(Function(f) f.cmd_01A))
     End Sub
 
-    ' Bez register.dbf v adresári programu sa štart pýta na súbor a číta register z jeho adresára.
+    ' Bez register.dbf v adresári programu sa štart pýta na súbor a číta register z jeho adresára;
+    ' adresár bez registra dostane dialóg znova.
     <Fact>
     Public Sub BezRegistraSaPytaNaAdresar()
         NovyStart()
         Dim iny = Path.Combine(Path.GetTempPath(), "v18register")
+        Dim bezRegistra = Path.Combine(Path.GetTempPath(), "v18bezregistra")
+        Directory.CreateDirectory(bezRegistra)
+        File.WriteAllText(Path.Combine(bezRegistra, "iny.dbf"), "")
         Directory.CreateDirectory(iny)
         File.Copy(Path.Combine(Adresar, "register.dbf"), Path.Combine(iny, "register.dbf"), True)
         File.Delete(Path.Combine(Adresar, "register.dbf"))
@@ -86,7 +90,10 @@ Public Class ExportTests
                                      Global.v18.My.MyProject.Forms.Menu.Dispose()
                                      Global.v18.My.MyProject.Forms.Menu = Nothing
                                      Global.v18.My.MyProject.Forms.Menu.Show()
-                                 End Sub, {}, Sub(f) Vyber(f, Path.Combine(iny, "register.dbf")))
+                                 End Sub, {}, Sub(f)
+                                                  AddHandler f.VisibleChanged, Sub() If f.Visible Then f.BeginInvoke(Sub() Vyber(f, Path.Combine(iny, "register.dbf")))
+                                                  Vyber(f, Path.Combine(bezRegistra, "iny.dbf"))
+                                              End Sub)
 
         Assert.Equal({"V domovskom adresári sa nenašiel register.dbf, nasleduje dialóg na vyhľadanie!"}, hlasky)
         Assert.Equal(iny, register_path)

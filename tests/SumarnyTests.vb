@@ -70,6 +70,15 @@ Public Class SumarnyTests
         Assert.Contains("Zoznam kritérií :" & vbCrLf, text)
     End Sub
 
+    ' Chýbajúci súbor kritérií je ako prázdny: výkaz za všetky školy.
+    <Fact>
+    Public Sub BezSuboruKriteriiVsetkySkoly()
+        NovyStart()
+        ZapisDveSkoly()
+        File.Delete(Path.Combine(Adresar, "kriteria_s.txt"))
+        Assert.Contains("Počet škôl celkom       :2", Zostava())
+    End Sub
+
     <Fact>
     Public Sub KrajVyberieLenJehoSkoly()
         NovyStart()

@@ -217,12 +217,13 @@ Public Class VstupyTests
 
     ''' <summary>
     ''' Protokol najprv bez výkazov, potom nad správnym, dvoma chybnými a chýbajúcimi výkazmi;
-    ''' zápis do .rtf a jeho otvorenie vrátia ten istý text.
+    ''' zápis do .rtf a jeho otvorenie vrátia ten istý text; zrušený dialóg súbor ani text nezmení.
     ''' </summary>
     <Fact>
     Sub Protokol_PoctyChybneAChybajuceVykazy_ZapisAOtvorenieRtf()
         NaUI(Sub() NovyStart())
         Dim texty As New List(Of String)
+        Dim ulozeny = ""
         Dim subor = IO.Path.Combine(Adresar, "protokol_test.rtf")
         IO.File.Delete(subor)
         Dim protokol As Action(Of Form) = Sub(f)
@@ -234,11 +235,22 @@ Public Class VstupyTests
                                                   p.RichTextBoxEx1.Text = ""
                                                   p.cmdOtvor.PerformClick()
                                                   texty.Add(p.RichTextBoxEx1.Text.Replace(vbCr, ""))
+                                                  ulozeny = IO.File.ReadAllText(subor)
+                                                  p.RichTextBoxEx1.Text = "iný"
+                                                  p.cmdZapis.PerformClick()
+                                                  p.cmdOtvor.PerformClick()
+                                                  texty.Add(p.RichTextBoxEx1.Text)
                                               End If
                                               p.cmdSpat.PerformClick()
                                           End Sub
         Dim naOkne = Sub(f As Form)
-                         If TypeOf f Is Global.v18.protokol Then protokol(f) Else VyberSubor(f, subor)
+                         If TypeOf f Is Global.v18.protokol Then
+                             protokol(f)
+                         Else
+                             ' Ten istý dialóg sa druhý raz zruší.
+                             AddHandler f.VisibleChanged, Sub() If f.Visible Then f.BeginInvoke(Sub() f.Close())
+                             VyberSubor(f, subor)
+                         End If
                      End Sub
         SOdpovedami(Sub() Global.v18.My.MyProject.Forms.Menu.ProtokolToolStripMenuItem.PerformClick(), {}, Neskor(naOkne))
         NaUI(Sub()
@@ -260,6 +272,8 @@ Public Class VstupyTests
                      chybajuce.Split(vbLf).Where(Function(r) r.StartsWith("0170")).Select(Function(r) r.Substring(0, 9)))
         Assert.DoesNotContain("xxxx", t)
         Assert.Equal(t, texty(2).TrimEnd(vbLf))
+        Assert.Equal("iný", texty(3))
+        Assert.Equal(ulozeny, IO.File.ReadAllText(subor))
     End Sub
 
     ' ---------------------------------------------------------------------------------------
