@@ -246,13 +246,13 @@ Public Class Odd1
     End Function
 
     Private Sub cmdZapisKS_Click(sender As Object, e As EventArgs) Handles cmdZapisKS.Click
-        Dim pretoze As Boolean = False
-        Dim nanzapisovanie As String
+        Dim chybaKS1 As Boolean = False
+        Dim strSQL As String
 
         If maChybuZapisu() Then Exit Sub
         If KontrolaPriebZaverKS() Then
             If MessageBox.Show("Ešte ste neopravili všetky chyby, chcete vetu zapísať aj s chybami ?", "Chyba", MessageBoxButtons.YesNo, MessageBoxIcon.Question) = Windows.Forms.DialogResult.Yes Then
-                pretoze = True
+                chybaKS1 = True
             Else
                 TextBox141.Focus()
                 TextBox141.Select(0, TextBox141.Text.Length)
@@ -261,16 +261,16 @@ Public Class Odd1
         End If
 
         If currentRecordIndex = -1 Then
-            zapisVetu01A(True, pretoze)
+            zapisVetu01A(True, chybaKS1)
         Else
-            nanzapisovanie = "UPDATE sv18_01A SET P0116_02 = ? ,P0116_03= ? ,P0116_04= ?" & _
+            strSQL = "UPDATE sv18_01A SET P0116_02 = ? ,P0116_03= ? ,P0116_04= ?" & _
                              " ,P0116_05 = ? ,P0116_06= ? ,P0116_07= ? ,P0116_08 = ? ,P0116_09= ?" & _
                              " ,P0116_10= ? ,P0116_11 = ? ,P0116_12= ? ,chyba_ks1= ? WHERE KODSKO = ?"
-            da_01A.SelectCommand = New OleDb.OleDbCommand(nanzapisovanie, con_01ab)
+            da_01A.SelectCommand = New OleDb.OleDbCommand(strSQL, con_01ab)
             For Each tb As TextBox In ksTB()
                 da_01A.SelectCommand.Parameters.AddWithValue("?", tb.Text)
             Next tb
-            da_01A.SelectCommand.Parameters.AddWithValue("?", pretoze)
+            da_01A.SelectCommand.Parameters.AddWithValue("?", chybaKS1)
             da_01A.SelectCommand.Parameters.AddWithValue("?", VyberKodsko_z.TBkodsko.Text)
             con_01ab.Open()
             da_01A.SelectCommand.ExecuteNonQuery()
