@@ -19,10 +19,10 @@ Partial Public Class Odd2
     Friend WithEvents TextBox142 As System.Windows.Forms.TextBox
 
     Private Sub cmdZapisKS_Click(sender As Object, e As EventArgs) Handles cmdZapisKS.Click
-        Dim pretoze As Boolean = False
-        Dim ukoncobkonal As Boolean = False
-        Dim cb1 As New OleDb.OleDbCommandBuilder(da_01A)
-        Dim nanzapisovanie As String
+        Dim chybaKS2 As Boolean = False
+        Dim jeChyba As Boolean = False
+        Dim cmbuilder_01A As New OleDb.OleDbCommandBuilder(da_01A)
+        Dim strSQL As String
 
         ' Me.Controls holds only the form's direct children. Text boxes inside containers are not
         ' checked here. Any ErrorProvider1 error aborts the save without a message.
@@ -38,14 +38,14 @@ Partial Public Class Odd2
 
         For Each ctl As Control In Me.Controls      'kontrola chyby vo labeloch k kontrolnym suctom
             If (TypeOf (ctl) Is TextBox) Or (TypeOf (ctl) Is Label) Then
-                If ErrorProvider2.GetError(ctl) <> "" Then ukoncobkonal = True
+                If ErrorProvider2.GetError(ctl) <> "" Then jeChyba = True
             End If
         Next ctl
         ' Yes saves anyway and marks chyba_ks2 True. No returns to the first checksum field
         ' without saving.
-        If ukoncobkonal Then
+        If jeChyba Then
             If MessageBox.Show("Ešte ste neopravili všetky chyby, chcete vetu zapísať aj s chybami ?", "Chyba", MessageBoxButtons.YesNo, MessageBoxIcon.Question) = Windows.Forms.DialogResult.Yes Then
-                pretoze = True
+                chybaKS2 = True
             Else
                 Me.TextBox141.Focus()
                 Me.TextBox141.Select(0, Me.TextBox141.Text.Length)
@@ -109,7 +109,7 @@ Partial Public Class Odd2
             dsNewRow("P0402_03") = 0
             dsNewRow("P0416_02") = 0
             dsNewRow("P0416_03") = 0
-            If pretoze Then                         'podla hodnoty premennej pretoze dopiseme check do db alebo false
+            If chybaKS2 Then                        'podla hodnoty premennej chybaKS2 dopiseme check do db alebo false
                 dsNewRow("chyba_ks2") = True
             Else
                 dsNewRow("chyba_ks2") = False
@@ -123,14 +123,14 @@ Partial Public Class Odd2
         Else
             ' OleDb binds each ? by position only. The parameters added below must follow this
             ' column order, P0216_02 to P0216_15, with the school code last.
-            nanzapisovanie = "UPDATE sv18_01A SET P0216_02 = ? ,P0216_03= ? ,P0216_04= ?" &
+            strSQL = "UPDATE sv18_01A SET P0216_02 = ? ,P0216_03= ? ,P0216_04= ?" &
                             " ,P0216_05 = ? ,P0216_06= ? ,P0216_07= ?" &
                             " ,P0216_08 = ? ,P0216_09= ? ,P0216_10= ?" &
                             " ,P0216_11 = ? ,P0216_12= ? ,P0216_13= ?" &
                             " ,P0216_14= ? ,P0216_15= ?" &
-                             " ,chyba_ks2= " & pretoze & " WHERE KODSKO = ?"
+                             " ,chyba_ks2= " & chybaKS2 & " WHERE KODSKO = ?"
 
-            da_01A.SelectCommand = New OleDb.OleDbCommand(nanzapisovanie, con_01ab)
+            da_01A.SelectCommand = New OleDb.OleDbCommand(strSQL, con_01ab)
             ' The array order matches P0216_02 to P0216_15 in the UPDATE text. Reordering the
             ' boxes would write figures into the wrong columns.
             For Each tb As TextBox In {TextBox141, TextBox142, TextBox143, TextBox144, TextBox145, TextBox146, TextBox147, TextBox148, TextBox149, TextBox150, TextBox151, TextBox152, TextBox153, TextBox154}
@@ -220,7 +220,7 @@ Partial Public Class Odd2
     End Sub
 
     Private Sub cmdVymazJazyk_Click(sender As Object, e As EventArgs) Handles cmdVymazJazyk.Click
-        Dim cb4 As New OleDb.OleDbCommandBuilder(da_01B)
+        Dim cmbuilder_01B As New OleDb.OleDbCommandBuilder(da_01B)
         Dim i As Integer
 
         Dim kratkyJazyk As String
