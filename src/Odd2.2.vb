@@ -161,11 +161,7 @@ Partial Public Class Odd2
 
         enabluj101()
 
-        Dim dlhyJazyk As String
-
-        dlhyJazyk = cmbJazykyOprava.SelectedItem
-
-        nacitajJazykDoTextBox(dlhyJazyk)
+        nacitajJazykDoTextBox(cmbJazykyOprava.SelectedItem)
 
         LabelJazyk.Text = cmbJazykyOprava.SelectedItem
 
