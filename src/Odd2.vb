@@ -397,7 +397,7 @@ Partial Public Class Odd2
                            "neplatí, že s6 <= s7 !", "neplatí, že s8 <= s9 !", _
                            "neplatí, že s10 <= s11 !", "neplatí, že s12 <= s13 !", _
                            "neplatí, že s14 <= s15 !"}
-        Dim chybaTexvbox() As String = _
+        Dim PopisChybyKS() As String = _
         {"Chyba kontrolného súčtu - s2", _
                         "Chyba kontrolného súčtu - s3", "Chyba kontrolného súčtu - s4", _
                         "Chyba kontrolného súčtu - s5", "Chyba kontrolného súčtu - s6", _
@@ -468,7 +468,7 @@ Partial Public Class Odd2
                 Select Case index
                     Case 0 To 13
                         If chyby(index + 28, 1) = "t" Then
-                            ErrorProvider2.SetError(ctl, chybaTexvbox(index))
+                            ErrorProvider2.SetError(ctl, PopisChybyKS(index))
                         Else
                             ErrorProvider2.SetError(ctl, Nothing)
                         End If
