@@ -30,7 +30,7 @@ Public Class Odd3_z
         Dim err As String
         Dim chybaO3 As Boolean = False
 
-        Dim custCB As New OleDb.OleDbCommandBuilder(da_01A)
+        Dim cmbuilder_01A As New OleDb.OleDbCommandBuilder(da_01A)
         Dim _control As Control
         For Each _control In Me.Controls
             If TypeOf _control Is System.Windows.Forms.TextBox Then
