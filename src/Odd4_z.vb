@@ -31,9 +31,9 @@ Public Class Odd4_z
     Private Sub OkButon_Click(sender As Object, e As EventArgs) Handles OkButon.Click
         Dim commandUPDATE As String
         Dim err As String
-        Dim chybaKS1 As Boolean = False
+        Dim chybaO4 As Boolean = False
 
-        Dim custCB As New OleDb.OleDbCommandBuilder(da_01A)
+        Dim cmbuilder_01A As New OleDb.OleDbCommandBuilder(da_01A)
         Dim _control As Control
         ' ErrorProvider1 holds the per-box format errors set in Validating, and any of them blocks
         ' the save with no message. ErrorProvider2 holds only the total checks below, which the
@@ -88,7 +88,7 @@ Public Class Odd4_z
                 Exit Sub
             Else
                 ' Answering Yes saves the record anyway and stores the override in chyba_o4.
-                chybaKS1 = True
+                chybaO4 = True
             End If
 
         End If
@@ -149,7 +149,7 @@ Public Class Odd4_z
             dsNewRow.Item("CHYBA_O1") = False
             dsNewRow.Item("CHYBA_O2") = False
             dsNewRow.Item("CHYBA_O3") = False
-            If chybaKS1 Then
+            If chybaO4 Then
                 dsNewRow.Item("chyba_o4") = True
             Else
                 dsNewRow.Item("chyba_o4") = False
@@ -185,7 +185,7 @@ Public Class Odd4_z
             da_01A.SelectCommand.Parameters.AddWithValue("@P0402_03", TB402_03.Text)
             da_01A.SelectCommand.Parameters.AddWithValue("@P0416_02", TB416_02.Text)
             da_01A.SelectCommand.Parameters.AddWithValue("@P0416_03", TB416_03.Text)
-            da_01A.SelectCommand.Parameters.AddWithValue("@chyba_o4", chybaKS1)
+            da_01A.SelectCommand.Parameters.AddWithValue("@chyba_o4", chybaO4)
             da_01A.SelectCommand.Parameters.AddWithValue("@KODSKO", VyberKodsko_z.TBkodsko.Text)
             ' The connection is opened only for this single statement and closed right after it.
             con_01ab.Open()
