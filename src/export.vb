@@ -13,8 +13,8 @@ Public Class export
         Dim workdir As String
         Dim dsms As New DataSet
         Dim dsex As New DataSet
-        Dim exportr As New OleDbDataAdapter
-        Dim msender As New OleDbDataAdapter
+        Dim dams01A As New OleDbDataAdapter
+        Dim dams01B As New OleDbDataAdapter
         Dim daex As New OleDbDataAdapter
         Dim damd As New OleDbDataAdapter
         Dim exportb As New OleDbCommandBuilder(daex)
@@ -36,13 +36,13 @@ Public Class export
 
         cmd = New OleDbCommand("select * from sv18_01B", cnms)
 
-        msender.SelectCommand = cmd
-        msender.Fill(dsms, "sv18_01B")
+        dams01B.SelectCommand = cmd
+        dams01B.Fill(dsms, "sv18_01B")
 
         cmd = New OleDbCommand("select * from sv18_01a", cnms)
 
-        exportr.SelectCommand = cmd
-        exportr.Fill(dsms, "sv18_01a")
+        dams01A.SelectCommand = cmd
+        dams01A.Fill(dsms, "sv18_01a")
 
         cmd = New OleDbCommand("select * from sv18_01a.dbf", cnex)
 
@@ -135,11 +135,11 @@ Public Class export
         Dim dsex As New DataSet
 
         Dim workdir As String
-        Dim msender As New OleDbDataAdapter
-        Dim exportr As New OleDbDataAdapter
-        ' The builder derives the InsertCommand from exportr's select when Update runs. Without
+        Dim dams As New OleDbDataAdapter
+        Dim daex As New OleDbDataAdapter
+        ' The builder derives the InsertCommand from daex's select when Update runs. Without
         ' it, Update has no command for the added rows.
-        Dim exportb As New OleDbCommandBuilder(exportr)
+        Dim exportb As New OleDbCommandBuilder(daex)
         Dim nr As DataRow
         Dim i As Integer
 
@@ -187,16 +187,16 @@ Public Class export
         ' Fill opens and closes each connection itself, so neither connection is opened
         ' explicitly.
         cmd = New OleDbCommand("select * from sv18_01a", cnms)  'zdroj dat
-        msender.SelectCommand = cmd
-        msender.Fill(dsms, "sv18_01a")
+        dams.SelectCommand = cmd
+        dams.Fill(dsms, "sv18_01a")
 
         ' The table name contains a dot, so it is bracketed to be read as one name.
         cmd = New OleDbCommand("select * from [" & cvnazov & "]", cnex)
-        exportr.SelectCommand = cmd
+        daex.SelectCommand = cmd
         ' Tables are filled as "sv18_01a" but read as "sv18_01A". DataSet lookup ignores case
         ' while only one table matches, so adding a table differing only in case would break these
         ' lookups.
-        exportr.Fill(dsex, "sv18_01a")
+        daex.Fill(dsex, "sv18_01a")
 
 
         For i = 0 To dsms.Tables("sv18_01A").Rows.Count - 1
@@ -267,7 +267,7 @@ Public Class export
         ' Inserts all collected rows into the dbf. If an insert fails, rows sent before it stay in
         ' the file. With an empty source table, the output stays a blank copy of the template and
         ' the message still appears.
-        exportr.Update(dsex, "sv18_01A")   'updatovanie riadkov z v18.mdb sv18_01A do vystupnej dbf tabulky
+        daex.Update(dsex, "sv18_01A")   'updatovanie riadkov z v18.mdb sv18_01A do vystupnej dbf tabulky
         MessageBox.Show("Export tabuľky sv18_01A do dbf formátu bol ukončený !", "Oznam", MessageBoxButtons.OK, MessageBoxIcon.Information)  'informacia o priebehu
 
     End Sub
@@ -285,9 +285,9 @@ Public Class export
         Dim dsex As New DataSet
 
         Dim workdir As String
-        Dim msender As New OleDbDataAdapter
-        Dim exportr As New OleDbDataAdapter
-        Dim exportb As New OleDbCommandBuilder(exportr)
+        Dim dams As New OleDbDataAdapter
+        Dim daex As New OleDbDataAdapter
+        Dim exportb As New OleDbCommandBuilder(daex)
         Dim nr As DataRow
         Dim i As Integer
 
@@ -325,16 +325,16 @@ Public Class export
         cnex.ConnectionString = "Provider=Microsoft.ACE.OLEDB.12.0;Data Source=" & cvfilename & ";Extended Properties=DBASE III;"
 
         cmd = New OleDbCommand("select * from sv18_01B", cnms)  'zdroj dat
-        msender.SelectCommand = cmd
+        dams.SelectCommand = cmd
         ' Filled as "sv18_01B" but read below as "sv18_01b". This works only because lookup
         ' ignores case while the name is unique in the DataSet.
-        msender.Fill(dsms, "sv18_01B")
+        dams.Fill(dsms, "sv18_01B")
 
         cmd = New OleDbCommand("select * from [" & cvnazov & "]", cnex)
-        exportr.SelectCommand = cmd
+        daex.SelectCommand = cmd
         ' Filled as "sv18_01b" and read as "sv18_01B". The same case-insensitive lookup rule
         ' applies.
-        exportr.Fill(dsex, "sv18_01b")
+        daex.Fill(dsex, "sv18_01b")
 
 
         For i = 0 To dsms.Tables("sv18_01B").Rows.Count - 1
@@ -376,7 +376,7 @@ Public Class export
 
         ' One Update inserts every row added in the loop. An empty source leaves the output as a
         ' blank template copy.
-        exportr.Update(dsex, "sv18_01B")  'updatovaniu vystupnej tabulky sv18_01B z databazy v18.mdb
+        daex.Update(dsex, "sv18_01B")  'updatovaniu vystupnej tabulky sv18_01B z databazy v18.mdb
         MessageBox.Show("Export tabuľky sv18_01B do dbf formátu bol ukončený !", "Oznam", MessageBoxButtons.OK, MessageBoxIcon.Information)
 
     End Sub
