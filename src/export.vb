@@ -150,30 +150,30 @@ Public Class export
 
         If OpenFileDialog1.FileName = "" Then Exit Sub
 
-        Dim cvfilename As String = OpenFileDialog1.FileName
+        Dim cvcesta As String = OpenFileDialog1.FileName
         Dim cvnazov As String
         Dim cvmiesto As Integer
 
         ' Forces the extension to .dbf: "C:\data\out.DBF" becomes "C:\data\out.dbf". The name must
         ' contain a dot, or Remove(-1) throws.
-        cvmiesto = cvfilename.LastIndexOf(".")
-        cvfilename = cvfilename.Remove(cvmiesto)
-        cvfilename = cvfilename + ".dbf"
+        cvmiesto = cvcesta.LastIndexOf(".")
+        cvcesta = cvcesta.Remove(cvmiesto)
+        cvcesta = cvcesta + ".dbf"
         ' Splits the path into folder "C:\data" and file name "out.dbf", because the dBase
         ' provider takes a folder as its data source and treats each file in it as a table.
-        cvmiesto = cvfilename.LastIndexOf(Path.DirectorySeparatorChar)
-        cvnazov = cvfilename.Substring(cvmiesto + 1)
-        cvfilename = cvfilename.Remove(cvmiesto)
+        cvmiesto = cvcesta.LastIndexOf(Path.DirectorySeparatorChar)
+        cvnazov = cvcesta.Substring(cvmiesto + 1)
+        cvcesta = cvcesta.Remove(cvmiesto)
 
         If File.Exists(workdir + "\VZOR_01A.dbf") Then   'nakopirovanie vzorovej tabulky zo startup adresaru
 
             ' File.Copy below does not overwrite, so any existing file is removed first, once the
             ' template is known to be there.
-            File.Delete(cvfilename + "\" + cvnazov) 'vymazanie suboru
+            File.Delete(cvcesta + "\" + cvnazov) 'vymazanie suboru
 
             ' The template copy gives the output file its column layout. Filling from it below
             ' yields an empty table whose columns NewRow uses.
-            File.Copy(workdir + "\VZOR_01A.dbf", cvfilename + "\" + cvnazov)
+            File.Copy(workdir + "\VZOR_01A.dbf", cvcesta + "\" + cvnazov)
 
         Else
             MessageBox.Show("Súbor VZOR_01A.dbf sa nenachádza v adresári " + workdir + " doplňte ho z inštalácie !", "Chyba", MessageBoxButtons.OK, MessageBoxIcon.Error)
@@ -182,7 +182,7 @@ Public Class export
 
         cnms.ConnectionString = "Provider=Microsoft.ACE.OLEDB.12.0;Data Source=" & workdir & "\v18.mdb"
         ' Data Source is the folder, not the file. The table is named in the query instead.
-        cnex.ConnectionString = "Provider=Microsoft.ACE.OLEDB.12.0;Data Source=" & cvfilename & ";Extended Properties=DBASE III;"
+        cnex.ConnectionString = "Provider=Microsoft.ACE.OLEDB.12.0;Data Source=" & cvcesta & ";Extended Properties=DBASE III;"
 
         ' Fill opens and closes each connection itself, so neither connection is opened
         ' explicitly.
@@ -299,22 +299,22 @@ Public Class export
 
         If OpenFileDialog1.FileName = "" Then Exit Sub
 
-        Dim cvfilename As String = OpenFileDialog1.FileName
+        Dim cvcesta As String = OpenFileDialog1.FileName
         Dim cvnazov As String
         Dim cvmiesto As Integer
 
-        cvmiesto = cvfilename.LastIndexOf(".")
-        cvfilename = cvfilename.Remove(cvmiesto)
-        cvfilename = cvfilename + ".dbf"
-        cvmiesto = cvfilename.LastIndexOf(Path.DirectorySeparatorChar)
-        cvnazov = cvfilename.Substring(cvmiesto + 1)
-        cvfilename = cvfilename.Remove(cvmiesto)
+        cvmiesto = cvcesta.LastIndexOf(".")
+        cvcesta = cvcesta.Remove(cvmiesto)
+        cvcesta = cvcesta + ".dbf"
+        cvmiesto = cvcesta.LastIndexOf(Path.DirectorySeparatorChar)
+        cvnazov = cvcesta.Substring(cvmiesto + 1)
+        cvcesta = cvcesta.Remove(cvmiesto)
 
         If File.Exists(workdir + "\VZOR_01B.dbf") Then   'nakopirovanie vzorovej tabulky zo startup adresaru
 
             ' File.Copy below does not overwrite, so any existing file is removed first.
-            File.Delete(cvfilename + "\" + cvnazov) 'vymazanie suboru
-            File.Copy(workdir + "\VZOR_01B.dbf", cvfilename + "\" + cvnazov)
+            File.Delete(cvcesta + "\" + cvnazov) 'vymazanie suboru
+            File.Copy(workdir + "\VZOR_01B.dbf", cvcesta + "\" + cvnazov)
 
         Else
             MessageBox.Show("Súbor VZOR_01B.dbf sa nenachádza v adresári " + workdir + " doplňte ho z inštalácie !", "Chyba", MessageBoxButtons.OK, MessageBoxIcon.Error)
@@ -322,7 +322,7 @@ Public Class export
         End If
 
         cnms.ConnectionString = "Provider=Microsoft.ACE.OLEDB.12.0;Data Source=" & workdir & "\v18.mdb"
-        cnex.ConnectionString = "Provider=Microsoft.ACE.OLEDB.12.0;Data Source=" & cvfilename & ";Extended Properties=DBASE III;"
+        cnex.ConnectionString = "Provider=Microsoft.ACE.OLEDB.12.0;Data Source=" & cvcesta & ";Extended Properties=DBASE III;"
 
         cmd = New OleDbCommand("select * from sv18_01B", cnms)  'zdroj dat
         dams.SelectCommand = cmd
