@@ -8,7 +8,7 @@ Public Class Menu
     ''' sv18_01A must both be loaded before the relation at the end is added.
     ''' </summary>
     Private Sub Menu_Load(sender As Object, e As EventArgs) Handles MyBase.Load
-        Dim trz As Integer
+        Dim miesto As Integer
 
         Dim blebus As Boolean
         Dim blebu As Boolean
@@ -94,8 +94,8 @@ Public Class Menu
                     str = OpenFileDialog1.FileName
                     ' Keeps only the folder part, e.g. "D:\x\register.dbf" gives "D:\x". The query
                     ' always reads register.dbf from that folder, whatever file name was picked.
-                    trz = str.LastIndexOf(IO.Path.DirectorySeparatorChar)
-                    register_path = str.Remove(trz)
+                    miesto = str.LastIndexOf(IO.Path.DirectorySeparatorChar)
+                    register_path = str.Remove(miesto)
 
                     ' Only the register is read through con_register. The code tables below still
                     ' come from the startup folder through con.
