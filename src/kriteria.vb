@@ -9,7 +9,7 @@ Public Class kriteria
         Dim ds_kraj As New System.Data.DataView
         Dim ds_okres As New System.Data.DataView
         Dim ds_zriadz As New System.Data.DataView
-        Dim dva() As String = {"Bratislavský kraj", "Trnavský kraj", "Trenčiansky kraj", "Nitriansky kraj",
+        Dim poleKrajov() As String = {"Bratislavský kraj", "Trnavský kraj", "Trenčiansky kraj", "Nitriansky kraj",
                                "Žilinský kraj", "Banskobystrický kraj", "Prešovský kraj", "Košický kraj"}
         ' The grid keeps its trailing blank new-row line, so Zapis stops one row short of
         ' Rows.Count to skip it.
@@ -214,13 +214,13 @@ Public Class kriteria
     End Sub
 
     Private Sub cmdKraj_Click(sender As Object, e As EventArgs) Handles cmdKraj.Click
-        Dim dva() As String = {"1-Bratislavský kraj", "2-Trnavský kraj", "3-Trenčiansky kraj", "4-Nitriansky kraj",
+        Dim poleKrajov() As String = {"1-Bratislavský kraj", "2-Trnavský kraj", "3-Trenčiansky kraj", "4-Nitriansky kraj",
                                "5-Žilinský kraj", "6-Banskobystrický kraj", "7-Prešovský kraj", "8-Košický kraj"}
         ' The list must be unbound before plain strings can be added to Items.
         clbVsetko.DataSource = Nothing
         clbVsetko.Items.Clear()
         For i = 0 To 7
-            clbVsetko.Items.Add(dva(i))
+            clbVsetko.Items.Add(poleKrajov(i))
         Next
         cmdOdznac.Visible = True
         clbVsetko.Size = New Size(200, 334)
