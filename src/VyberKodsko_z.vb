@@ -96,14 +96,14 @@ Public Class VyberKodsko_z
         Button3.CausesValidation = True
         Button4.CausesValidation = True
 
-        Dim indexKOD0 As Short
+        Dim indexKodsko As Short
         Dim chybovaHlaseniePrazdne As String = "Kód školy sa nenašiel v číselníku"
         ' The " ," suffix makes FindString, a case-insensitive prefix match on citaj, accept only
         ' the whole code: "12" searches "12 ," and so cannot match a row whose citaj starts "123
         ' ,".
-        indexKOD0 = CBKodsko_z.FindString(TBkodsko.Text + " ,")
+        indexKodsko = CBKodsko_z.FindString(TBkodsko.Text + " ,")
 
-        If indexKOD0 = -1 Then
+        If indexKodsko = -1 Then
             e.Cancel = True
             TBkodsko.Focus()
             TBkodsko.Select(0, TBkodsko.Text.Length)
@@ -116,7 +116,7 @@ Public Class VyberKodsko_z
             ' the school already selected: it filters dvNew_01A and dvNew_01B, sets
             ' currentRecordIndex and loads samsko and kodskom of an existing report.
             CBKodsko_z.SelectedIndex = -1
-            CBKodsko_z.SelectedIndex = indexKOD0
+            CBKodsko_z.SelectedIndex = indexKodsko
             Dim forDisplay0 As String
             forDisplay0 = CType(CBKodsko_z.SelectedItem, DataRowView)("kodsko") '<zrejme netreba
             [TBkodsko].Text = forDisplay0
@@ -143,14 +143,14 @@ Public Class VyberKodsko_z
 
     Private Sub TBKodskoPrid_Validating(sender As Object, e As CancelEventArgs) Handles TBKodskoPrid.Validating
 
-        Dim indexKOD0 As Int16
+        Dim indexKodsko As Int16
         Dim chybovaHlaseniePrazdne = "Kód školy sa nenašiel v číselníku prid"
 
         ' The parent code is checked only for an attached school; for "1" the field is disabled
         ' and emptied.
         If TBSamsko.Text = "0" Then
-            indexKOD0 = CBKodskoPrid.FindString(TBKodskoPrid.Text + " ,")
-            If indexKOD0 = -1 Then
+            indexKodsko = CBKodskoPrid.FindString(TBKodskoPrid.Text + " ,")
+            If indexKodsko = -1 Then
                 e.Cancel = True
                 TBKodskoPrid.Focus()
                 TBKodskoPrid.Select(0, TBKodskoPrid.Text.Length)
@@ -158,7 +158,7 @@ Public Class VyberKodsko_z
                 Exit Sub
             Else
                 e.Cancel = False
-                CBKodskoPrid.SelectedIndex = indexKOD0
+                CBKodskoPrid.SelectedIndex = indexKodsko
                 ErrorProvider1.SetError(TBKodskoPrid, Nothing)
             End If
         End If
