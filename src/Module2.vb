@@ -371,14 +371,14 @@ Module Module2
     ''' selection, and always with "del".
     ''' </summary>
     Function jeJazykV01B(kod_jazyka As Object) As Object
-        Dim skRaz_jaz As String
+        Dim skr_jaz As String
 
-        skRaz_jaz = Trim(CType(cisJazykov.lbJazyky.SelectedItem, DataRowView)("KOD_POLOZ").ToString)
+        skr_jaz = Trim(CType(cisJazykov.lbJazyky.SelectedItem, DataRowView)("KOD_POLOZ").ToString)
 
-        If (cisJazykov.TBKodJazyka.Tag = "akt" And Trim(kod_jazyka) <> skRaz_jaz Or cisJazykov.TBKodJazyka.Tag = "del") Then
+        If (cisJazykov.TBKodJazyka.Tag = "akt" And Trim(kod_jazyka) <> skr_jaz Or cisJazykov.TBKodJazyka.Tag = "del") Then
 
             For i = 0 To ds_01B.Tables("sv18_01B").Rows.Count - 1
-                If (ds_01B.Tables("sv18_01B").Rows(i).Item("JAZMZN") = skRaz_jaz.ToUpper) Then
+                If (ds_01B.Tables("sv18_01B").Rows(i).Item("JAZMZN") = skr_jaz.ToUpper) Then
                     jeJazykV01B = True
                     Exit Function
                 End If
