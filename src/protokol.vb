@@ -67,19 +67,19 @@ Public Class protokol
         Dim i As Integer
         Dim ipor() As String = {"s2", "s3", "s4", "s5", "s6", "s7", "s8", "s9", "s10",
                                 "s11", "s12", "s13", "s14", "s15"}
-        Dim indexPoql As Int32 = -1
+        Dim indexPola As Int32 = -1
 
         For i = 0 To 10
 
             If ds_protokol.Tables("sv18_01a").Rows(iRow).Item(9 + i) <> Pks1(i) Then
 
-                indexPoql += 1
-                ReDim Preserve poleKS1Chyby(indexPoql)
-                poleKS1Chyby(indexPoql) = "Nesprávny kontrolný súčet v I. oddiely - riadok 0116 " & ipor(i)
+                indexPola += 1
+                ReDim Preserve poleKS1Chyby(indexPola)
+                poleKS1Chyby(indexPola) = "Nesprávny kontrolný súčet v I. oddiely - riadok 0116 " & ipor(i)
 
             End If
         Next
-        indexPoql = -1
+        indexPola = -1
         ' poleKS2Chyby is reset here but poleKS1Chyby is not, so each call rebuilds the KS2 list
         ' from scratch while the KS1 list depends on the reset at 712.
         ReDim poleKS2Chyby(0)
@@ -87,9 +87,9 @@ Public Class protokol
 
             If ds_protokol.Tables("sv18_01a").Rows(iRow).Item(20 + i) <> Pks2(i) Then
 
-                indexPoql += 1
-                ReDim Preserve poleKS2Chyby(indexPoql)
-                poleKS2Chyby(indexPoql) = "Nesprávny kontrolný súčet v II. oddiely - riadok 0216 " & ipor(i)
+                indexPola += 1
+                ReDim Preserve poleKS2Chyby(indexPola)
+                poleKS2Chyby(indexPola) = "Nesprávny kontrolný súčet v II. oddiely - riadok 0216 " & ipor(i)
 
             End If
         Next
@@ -115,37 +115,37 @@ Public Class protokol
     ''' </summary>
     Public Sub kontrolujO4(ByVal iRow)
 
-        Dim indexPoql As Int32 = -1
+        Dim indexPola As Int32 = -1
 
         If ds_protokol.Tables("sv18_01a").Rows(iRow)(41) > ds_protokol.Tables("sv18_01a").Rows(iRow)(40) Then
 
-            indexPoql += 1
-            ReDim Preserve poleOdd4Chyby(indexPoql)
-            poleOdd4Chyby(indexPoql) = "V riadku 0401 neplatí s2 >= s3 !"
+            indexPola += 1
+            ReDim Preserve poleOdd4Chyby(indexPola)
+            poleOdd4Chyby(indexPola) = "V riadku 0401 neplatí s2 >= s3 !"
 
         End If
 
         If ds_protokol.Tables("sv18_01a").Rows(iRow)(43) > ds_protokol.Tables("sv18_01a").Rows(iRow)(42) Then
 
-            indexPoql += 1
-            ReDim Preserve poleOdd4Chyby(indexPoql)
-            poleOdd4Chyby(indexPoql) = "V riadku 0402 neplatí s2 >= s3 !"
+            indexPola += 1
+            ReDim Preserve poleOdd4Chyby(indexPola)
+            poleOdd4Chyby(indexPola) = "V riadku 0402 neplatí s2 >= s3 !"
 
         End If
 
         If ds_protokol.Tables("sv18_01a").Rows(iRow)(44) <> ds_protokol.Tables("sv18_01a").Rows(iRow)(40) + ds_protokol.Tables("sv18_01a").Rows(iRow)(42) Then
 
-            indexPoql += 1
-            ReDim Preserve poleOdd4Chyby(indexPoql)
-            poleOdd4Chyby(indexPoql) = "Riadok 0416_02 sa nerovná súčtu 0401_02+0402_02 !"
+            indexPola += 1
+            ReDim Preserve poleOdd4Chyby(indexPola)
+            poleOdd4Chyby(indexPola) = "Riadok 0416_02 sa nerovná súčtu 0401_02+0402_02 !"
 
         End If
 
         If ds_protokol.Tables("sv18_01a").Rows(iRow)(45) <> ds_protokol.Tables("sv18_01a").Rows(iRow)(41) + ds_protokol.Tables("sv18_01a").Rows(iRow)(43) Then
 
-            indexPoql += 1
-            ReDim Preserve poleOdd4Chyby(indexPoql)
-            poleOdd4Chyby(indexPoql) = "Riadok 0416_03 sa nerovná súčtu 0401_03+0402_03 !"
+            indexPola += 1
+            ReDim Preserve poleOdd4Chyby(indexPola)
+            poleOdd4Chyby(indexPola) = "Riadok 0416_03 sa nerovná súčtu 0401_03+0402_03 !"
 
         End If
 
@@ -238,61 +238,61 @@ Public Class protokol
     ''' </summary>
     Public Sub kontrolujKS1_log(ByVal iRow)
 
-        Dim indexPoql As Int32 = -1
+        Dim indexPola As Int32 = -1
 
         If ds_protokol.Tables("sv18_01a").Rows(iRow)(9) > ds_protokol.Tables("sv18_01a").Rows(iRow)(10) Then
 
-            indexPoql += 1
-            ReDim Preserve poleKS1LogChyby(indexPoql)
-            poleKS1LogChyby(indexPoql) = "V kontrolnom súčte oddielu I. -  neplatí, že s2 <= s3 !"
+            indexPola += 1
+            ReDim Preserve poleKS1LogChyby(indexPola)
+            poleKS1LogChyby(indexPola) = "V kontrolnom súčte oddielu I. -  neplatí, že s2 <= s3 !"
 
         End If
 
         If ds_protokol.Tables("sv18_01a").Rows(iRow)(10) < ds_protokol.Tables("sv18_01a").Rows(iRow)(11) Then
 
-            indexPoql += 1
-            ReDim Preserve poleKS1LogChyby(indexPoql)
-            poleKS1LogChyby(indexPoql) = "V kontrolnom súčte oddielu I. -  neplatí, že s3 >= s4 !"
+            indexPola += 1
+            ReDim Preserve poleKS1LogChyby(indexPola)
+            poleKS1LogChyby(indexPola) = "V kontrolnom súčte oddielu I. -  neplatí, že s3 >= s4 !"
 
         End If
 
         If ds_protokol.Tables("sv18_01a").Rows(iRow)(12) > ds_protokol.Tables("sv18_01a").Rows(iRow)(13) Then
 
-            indexPoql += 1
-            ReDim Preserve poleKS1LogChyby(indexPoql)
-            poleKS1LogChyby(indexPoql) = "V kontrolnom súčte oddielu I. -  neplatí, že s5 <= s6 !"
+            indexPola += 1
+            ReDim Preserve poleKS1LogChyby(indexPola)
+            poleKS1LogChyby(indexPola) = "V kontrolnom súčte oddielu I. -  neplatí, že s5 <= s6 !"
 
         End If
 
         If ds_protokol.Tables("sv18_01a").Rows(iRow)(13) < ds_protokol.Tables("sv18_01a").Rows(iRow)(14) Then
 
-            indexPoql += 1
-            ReDim Preserve poleKS1LogChyby(indexPoql)
-            poleKS1LogChyby(indexPoql) = "V kontrolnom súčte oddielu I. -  neplatí, že s6 >= s7 !"
+            indexPola += 1
+            ReDim Preserve poleKS1LogChyby(indexPola)
+            poleKS1LogChyby(indexPola) = "V kontrolnom súčte oddielu I. -  neplatí, že s6 >= s7 !"
 
         End If
 
         If ds_protokol.Tables("sv18_01a").Rows(iRow)(15) > ds_protokol.Tables("sv18_01a").Rows(iRow)(16) Then
 
-            indexPoql += 1
-            ReDim Preserve poleKS1LogChyby(indexPoql)
-            poleKS1LogChyby(indexPoql) = "V kontrolnom súčte oddielu I. -  neplatí, že s8 <= s9 !"
+            indexPola += 1
+            ReDim Preserve poleKS1LogChyby(indexPola)
+            poleKS1LogChyby(indexPola) = "V kontrolnom súčte oddielu I. -  neplatí, že s8 <= s9 !"
 
         End If
 
         If ds_protokol.Tables("sv18_01a").Rows(iRow)(16) < ds_protokol.Tables("sv18_01a").Rows(iRow)(17) Then
 
-            indexPoql += 1
-            ReDim Preserve poleKS1LogChyby(indexPoql)
-            poleKS1LogChyby(indexPoql) = "V kontrolnom súčte oddielu I. -  neplatí, že s9 >= s10 !"
+            indexPola += 1
+            ReDim Preserve poleKS1LogChyby(indexPola)
+            poleKS1LogChyby(indexPola) = "V kontrolnom súčte oddielu I. -  neplatí, že s9 >= s10 !"
 
         End If
 
         If ds_protokol.Tables("sv18_01a").Rows(iRow)(18) > ds_protokol.Tables("sv18_01a").Rows(iRow)(19) Then
 
-            indexPoql += 1
-            ReDim Preserve poleKS1LogChyby(indexPoql)
-            poleKS1LogChyby(indexPoql) = "V kontrolnom súčte oddielu I. -  neplatí, že s11 <= s12 !"
+            indexPola += 1
+            ReDim Preserve poleKS1LogChyby(indexPola)
+            poleKS1LogChyby(indexPola) = "V kontrolnom súčte oddielu I. -  neplatí, že s11 <= s12 !"
 
         End If
 
@@ -356,61 +356,61 @@ Public Class protokol
     ''' </summary>
     Public Sub kontrolujKS2_log(ByVal iRow)
 
-        Dim indexPoql As Int32 = -1
+        Dim indexPola As Int32 = -1
 
         If ds_protokol.Tables("sv18_01a").Rows(iRow)(20) > ds_protokol.Tables("sv18_01a").Rows(iRow)(21) Then
 
-            indexPoql += 1
-            ReDim Preserve poleKS2LogChyby(indexPoql)
-            poleKS2LogChyby(indexPoql) = "V kontrolnom súčte oddielu II. -  neplatí, že s2 <= s3 !"
+            indexPola += 1
+            ReDim Preserve poleKS2LogChyby(indexPola)
+            poleKS2LogChyby(indexPola) = "V kontrolnom súčte oddielu II. -  neplatí, že s2 <= s3 !"
 
         End If
 
         If ds_protokol.Tables("sv18_01a").Rows(iRow)(22) > ds_protokol.Tables("sv18_01a").Rows(iRow)(23) Then
 
-            indexPoql += 1
-            ReDim Preserve poleKS2LogChyby(indexPoql)
-            poleKS2LogChyby(indexPoql) = "V kontrolnom súčte oddielu II. -  neplatí, že s4 <= s5 !"
+            indexPola += 1
+            ReDim Preserve poleKS2LogChyby(indexPola)
+            poleKS2LogChyby(indexPola) = "V kontrolnom súčte oddielu II. -  neplatí, že s4 <= s5 !"
 
         End If
 
         If ds_protokol.Tables("sv18_01a").Rows(iRow)(24) > ds_protokol.Tables("sv18_01a").Rows(iRow)(25) Then
 
-            indexPoql += 1
-            ReDim Preserve poleKS2LogChyby(indexPoql)
-            poleKS2LogChyby(indexPoql) = "V kontrolnom súčte oddielu II. -  neplatí, že s6 <= s7 !"
+            indexPola += 1
+            ReDim Preserve poleKS2LogChyby(indexPola)
+            poleKS2LogChyby(indexPola) = "V kontrolnom súčte oddielu II. -  neplatí, že s6 <= s7 !"
 
         End If
 
         If ds_protokol.Tables("sv18_01a").Rows(iRow)(26) > ds_protokol.Tables("sv18_01a").Rows(iRow)(27) Then
 
-            indexPoql += 1
-            ReDim Preserve poleKS2LogChyby(indexPoql)
-            poleKS2LogChyby(indexPoql) = "V kontrolnom súčte oddielu II. -  neplatí, že s8 <= s9 !"
+            indexPola += 1
+            ReDim Preserve poleKS2LogChyby(indexPola)
+            poleKS2LogChyby(indexPola) = "V kontrolnom súčte oddielu II. -  neplatí, že s8 <= s9 !"
 
         End If
 
         If ds_protokol.Tables("sv18_01a").Rows(iRow)(28) > ds_protokol.Tables("sv18_01a").Rows(iRow)(29) Then
 
-            indexPoql += 1
-            ReDim Preserve poleKS2LogChyby(indexPoql)
-            poleKS2LogChyby(indexPoql) = "V kontrolnom súčte oddielu II. -  neplatí, že s10 <= s11 !"
+            indexPola += 1
+            ReDim Preserve poleKS2LogChyby(indexPola)
+            poleKS2LogChyby(indexPola) = "V kontrolnom súčte oddielu II. -  neplatí, že s10 <= s11 !"
 
         End If
 
         If ds_protokol.Tables("sv18_01a").Rows(iRow)(30) > ds_protokol.Tables("sv18_01a").Rows(iRow)(31) Then
 
-            indexPoql += 1
-            ReDim Preserve poleKS2LogChyby(indexPoql)
-            poleKS2LogChyby(indexPoql) = "V kontrolnom súčte oddielu II. -  neplatí, že s12 <= s13 !"
+            indexPola += 1
+            ReDim Preserve poleKS2LogChyby(indexPola)
+            poleKS2LogChyby(indexPola) = "V kontrolnom súčte oddielu II. -  neplatí, že s12 <= s13 !"
 
         End If
 
         If ds_protokol.Tables("sv18_01a").Rows(iRow)(32) > ds_protokol.Tables("sv18_01a").Rows(iRow)(33) Then
 
-            indexPoql += 1
-            ReDim Preserve poleKS2LogChyby(indexPoql)
-            poleKS2LogChyby(indexPoql) = "V kontrolnom súčte oddielu II. -  neplatí, že s14 <= s15 !"
+            indexPola += 1
+            ReDim Preserve poleKS2LogChyby(indexPola)
+            poleKS2LogChyby(indexPola) = "V kontrolnom súčte oddielu II. -  neplatí, že s14 <= s15 !"
 
         End If
 
