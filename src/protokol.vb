@@ -539,7 +539,7 @@ Public Class protokol
 
     Private Sub urobProtokol_Click(sender As Object, e As EventArgs) Handles urobProtokol.Click
         Dim i, j As Int32
-        Dim neboladoRegistra As Int32 = 0
+        Dim pocChybnych As Int32 = 0
         Dim iRow, iKOl As Int32
 
         Dim poleS1(10), poleS2(13) As Int32
@@ -606,11 +606,11 @@ Public Class protokol
                 dvNew_reg_p.RowFilter = "kodsko='" & ds_protokol.Tables("sv18_01A").Rows(iRow)("kodsko") & "'"
 
                 RichTextBoxEx1.Text += dvNew_reg_p(0)("citaj") & vbNewLine & vbNewLine
-                ' neboladoRegistra counts faulty reports, is the next free index in
+                ' pocChybnych counts faulty reports, is the next free index in
                 ' poleChybnychVykazov and becomes qqqq.
-                ReDim Preserve poleChybnychVykazov(neboladoRegistra)
-                poleChybnychVykazov(neboladoRegistra) = dvNew_reg_p(0)("citaj")
-                neboladoRegistra += 1
+                ReDim Preserve poleChybnychVykazov(pocChybnych)
+                poleChybnychVykazov(pocChybnych) = dvNew_reg_p(0)("citaj")
+                pocChybnych += 1
                 ' kontrolujO1 and kontrolujO2 append across all 01B rows of one school through
                 ' these shared indexes, so they must start at -1 for each report.
                 indexPoleCHyb1 = -1
@@ -792,7 +792,7 @@ Public Class protokol
         RichTextBoxEx1.Select(RichTextBoxEx1.Find("Výpis chýbajúcich výkazov"), 25)
         RichTextBoxEx1.SelectionFont = pismoOdsek
 
-        If neboladoRegistra <> 0 Then
+        If pocChybnych <> 0 Then
 
             For j = 0 To UBound(poleChybnychVykazov)
                 ' Find returns the first match, which is the heading written at 725; the missing
@@ -822,7 +822,7 @@ Public Class protokol
         RichTextBoxEx1.SelectedText = pozVstup.ToString
 
         RichTextBoxEx1.Select(RichTextBoxEx1.Find("qqqq"), 4)
-        RichTextBoxEx1.SelectedText = neboladoRegistra.ToString
+        RichTextBoxEx1.SelectedText = pocChybnych.ToString
 
         RichTextBoxEx1.SelectionStart = RichTextBoxEx1.Find("Počet")
 
