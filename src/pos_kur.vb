@@ -28,7 +28,7 @@ Public Class pos_kur
     End Sub
 
     Private Sub cmdUrobZostavu_Click(sender As Object, e As EventArgs) Handles cmdUrobZostavu.Click
-        Dim strNgram As String
+        Dim textRiadku As String
         Dim iRow As Integer
         Dim sam1 As Integer
         Dim a1 As Integer
@@ -114,8 +114,8 @@ Public Class pos_kur
         Console.WriteLine(UBound(sumarA, 2) & "UBOUND SUMARU")
         ' UBound includes the total column, so "Slovensko" is printed as the last row.
         For imm = 0 To UBound(sumarA, 2)
-            strNgram = urobRiadokA(imm)
-            RichTextBoxEx1.Text = RichTextBoxEx1.Text + strNgram & vbCrLf
+            textRiadku = urobRiadokA(imm)
+            RichTextBoxEx1.Text = RichTextBoxEx1.Text + textRiadku & vbCrLf
         Next imm
 
         RichTextBoxEx1.Text = RichTextBoxEx1.Text + " ───────────────────────────────────────────────────────────────────────" & vbCrLf
@@ -141,7 +141,6 @@ Public Class pos_kur
     ''' lines and one kraj line give "(icrkoko=...or icrkoko=...) and (substring(...)...)".
     ''' </summary>
     Public Function urobWhere()
-        Dim strNgram As String
         Dim kriteria As String
         Dim cesta As String = Application.StartupPath
         Dim strBuff As String
