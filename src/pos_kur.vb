@@ -148,7 +148,7 @@ Public Class pos_kur
         Dim iCount As Integer = 0
         Dim strFormz As String = ""
         Dim strIcrkoko As String = ""
-        Dim strSubist As String = ""
+        Dim strKraj As String = ""
         Dim strZriadz As String = ""
         Dim strFinal As String = ""
         retKriteria = "Zoznam kritérií :"
@@ -191,10 +191,10 @@ Public Class pos_kur
 
                 ' The region is matched against the first character of icrkoko.
                 Case "kraj"
-                    If Len(strSubist) = 0 Then
-                        strSubist = "substring(icrkoko,1,1)='" + ch(1) + "'"
+                    If Len(strKraj) = 0 Then
+                        strKraj = "substring(icrkoko,1,1)='" + ch(1) + "'"
                     Else
-                        strSubist += "or substring(icrkoko,1,1)='" + ch(1) + "'"
+                        strKraj += "or substring(icrkoko,1,1)='" + ch(1) + "'"
                     End If
 
                 Case "prevádzkár"
@@ -219,12 +219,12 @@ Public Class pos_kur
                 strFinal = strIcrkoko
             End If
         End If
-        If Len(strSubist) <> 0 Then
-            strSubist = "(" + strSubist + ")"
+        If Len(strKraj) <> 0 Then
+            strKraj = "(" + strKraj + ")"
             If Len(strFinal) <> 0 Then
-                strFinal += " and " + strSubist
+                strFinal += " and " + strKraj
             Else
-                strFinal = strSubist
+                strFinal = strKraj
             End If
         End If
         If Len(strZriadz) <> 0 Then
