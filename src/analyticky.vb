@@ -194,20 +194,20 @@ Public Class analyticky
         Dim nazovSuboru As String
 
         Dim sfz As String
-        Dim rsko As String
-        Dim rsaz As String
-        Dim raz As String
-        Dim rrr As String
+        Dim sOkres As String
+        Dim sKraj As String
+        Dim sPrevadzkar As String
+        Dim sFilter As String
 
         Dim popKr As String 'popis kriterii
 
         oddelovac = ","
         nazovSuboru = Application.StartupPath
         sfz = ""
-        rsko = ""
-        rsaz = ""
-        raz = ""
-        rrr = ""
+        sOkres = ""
+        sKraj = ""
+        sPrevadzkar = ""
+        sFilter = ""
         retKriteria = "Zoznam kritérií :"
         iParam = 0
         ' A missing file counts as an empty one.
@@ -242,24 +242,24 @@ Public Class analyticky
                         sfz = sfz & "or formaz='" & t(1) & "'"
                     End If
                 Case "okres"
-                    If Len(rsko) = 0 Then
-                        rsko = "icrkoko='" & t(1) & "'"
+                    If Len(sOkres) = 0 Then
+                        sOkres = "icrkoko='" & t(1) & "'"
                     Else
-                        rsko = rsko & "or icrkoko='" & t(1) & "'"
+                        sOkres = sOkres & "or icrkoko='" & t(1) & "'"
                     End If
                 Case "kraj"
-                    If Len(rsaz) = 0 Then
+                    If Len(sKraj) = 0 Then
                         ' A region matches on the first character of icrkoko, so one kraj value
                         ' covers every okres code starting with it.
-                        rsaz = "substring(icrkoko,1,1)='" & t(1) & "'"
+                        sKraj = "substring(icrkoko,1,1)='" & t(1) & "'"
                     Else
-                        rsaz = rsaz & "or substring(icrkoko,1,1)='" & t(1) & "'"
+                        sKraj = sKraj & "or substring(icrkoko,1,1)='" & t(1) & "'"
                     End If
                 Case "prevádzkár"
-                    If Len(raz) = 0 Then
-                        raz = "zriadz='" & t(1) & "'"
+                    If Len(sPrevadzkar) = 0 Then
+                        sPrevadzkar = "zriadz='" & t(1) & "'"
                     Else
-                        raz = raz & "or zriadz='" & t(1) & "'"
+                        sPrevadzkar = sPrevadzkar & "or zriadz='" & t(1) & "'"
                     End If
             End Select
         End While
@@ -267,37 +267,37 @@ Public Class analyticky
         FileClose(1)
 
         If Len(sfz) <> 0 Then
-            rrr = "(" & sfz & ")"
+            sFilter = "(" & sfz & ")"
         End If
 
-        If Len(rsko) <> 0 Then
-            rsko = "(" & rsko & ")"
-            If Len(rrr) <> 0 Then
-                rrr += " and " & rsko
+        If Len(sOkres) <> 0 Then
+            sOkres = "(" & sOkres & ")"
+            If Len(sFilter) <> 0 Then
+                sFilter += " and " & sOkres
             Else
-                rrr = rsko
+                sFilter = sOkres
             End If
         End If
 
-        If Len(rsaz) <> 0 Then
-            rsaz = "(" & rsaz & ")"
-            If Len(rrr) <> 0 Then
-                rrr += " and " & rsaz
+        If Len(sKraj) <> 0 Then
+            sKraj = "(" & sKraj & ")"
+            If Len(sFilter) <> 0 Then
+                sFilter += " and " & sKraj
             Else
-                rrr = rsaz
+                sFilter = sKraj
             End If
         End If
 
-        If Len(raz) <> 0 Then
-            raz = "(" & raz & ")"
-            If Len(rrr) <> 0 Then
-                rrr += " and " & raz
+        If Len(sPrevadzkar) <> 0 Then
+            sPrevadzkar = "(" & sPrevadzkar & ")"
+            If Len(sFilter) <> 0 Then
+                sFilter += " and " & sPrevadzkar
             Else
-                rrr = raz
+                sFilter = sPrevadzkar
             End If
         End If
         retKriteria += popKr & vbNewLine & vbNewLine
-        Return rrr
+        Return sFilter
     End Function
 
     Private Sub analyticky_Load(sender As Object, e As EventArgs) Handles MyBase.Load
