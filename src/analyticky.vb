@@ -104,24 +104,24 @@ Public Class analyticky
 
         'zrobim riadok s celkovym sumarom
 
-        Dim ssj As Integer
-        Dim spa As Integer
-        Dim spr As Integer
+        Dim spoluZS As Integer
+        Dim spoluZSALej As Integer
+        Dim spoluPrij As Integer
 
-        ssj = 0
-        spa = 0
-        spr = 0
+        spoluZS = 0
+        spoluZSALej = 0
+        spoluPrij = 0
         ' The cells are strings and are converted back to numbers here.
         For j = 0 To UBound(sumarA, 2) - 1
-            ssj = ssj + sumarA(1, j)
-            spa = spa + sumarA(2, j)
-            spr = spr + sumarA(3, j)
+            spoluZS = spoluZS + sumarA(1, j)
+            spoluZSALej = spoluZSALej + sumarA(2, j)
+            spoluPrij = spoluPrij + sumarA(3, j)
         Next
 
         sumarA(0, iJ) = "Spolu počet"
-        sumarA(1, iJ) = ssj
-        sumarA(2, iJ) = spa
-        sumarA(3, iJ) = spr
+        sumarA(1, iJ) = spoluZS
+        sumarA(2, iJ) = spoluZSALej
+        sumarA(3, iJ) = spoluPrij
 
         '************************************************************************************************
 
