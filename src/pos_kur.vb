@@ -28,7 +28,7 @@ Public Class pos_kur
     End Sub
 
     Private Sub cmdUrobZostavu_Click(sender As Object, e As EventArgs) Handles cmdUrobZostavu.Click
-        Dim strNgram As String
+        Dim textRiadku As String
         Dim iRow As Integer
         Dim sam1 As Integer
         Dim a1 As Integer
@@ -114,8 +114,8 @@ Public Class pos_kur
         Console.WriteLine(UBound(sumarA, 2) & "UBOUND SUMARU")
         ' UBound includes the total column, so "Slovensko" is printed as the last row.
         For imm = 0 To UBound(sumarA, 2)
-            strNgram = urobRiadokA(imm)
-            RichTextBoxEx1.Text = RichTextBoxEx1.Text + strNgram & vbCrLf
+            textRiadku = urobRiadokA(imm)
+            RichTextBoxEx1.Text = RichTextBoxEx1.Text + textRiadku & vbCrLf
         Next imm
 
         RichTextBoxEx1.Text = RichTextBoxEx1.Text + " ───────────────────────────────────────────────────────────────────────" & vbCrLf
@@ -141,7 +141,6 @@ Public Class pos_kur
     ''' lines and one kraj line give "(icrkoko=...or icrkoko=...) and (substring(...)...)".
     ''' </summary>
     Public Function urobWhere()
-        Dim strNgram As String
         Dim kriteria As String
         Dim cesta As String = Application.StartupPath
         Dim strBuff As String
@@ -149,7 +148,7 @@ Public Class pos_kur
         Dim iCount As Integer = 0
         Dim strFormz As String = ""
         Dim strIcrkoko As String = ""
-        Dim strSubist As String = ""
+        Dim strKraj As String = ""
         Dim strZriadz As String = ""
         Dim strFinal As String = ""
         retKriteria = "Zoznam kritérií :"
@@ -192,10 +191,10 @@ Public Class pos_kur
 
                 ' The region is matched against the first character of icrkoko.
                 Case "kraj"
-                    If Len(strSubist) = 0 Then
-                        strSubist = "substring(icrkoko,1,1)='" + ch(1) + "'"
+                    If Len(strKraj) = 0 Then
+                        strKraj = "substring(icrkoko,1,1)='" + ch(1) + "'"
                     Else
-                        strSubist += "or substring(icrkoko,1,1)='" + ch(1) + "'"
+                        strKraj += "or substring(icrkoko,1,1)='" + ch(1) + "'"
                     End If
 
                 Case "prevádzkár"
@@ -220,12 +219,12 @@ Public Class pos_kur
                 strFinal = strIcrkoko
             End If
         End If
-        If Len(strSubist) <> 0 Then
-            strSubist = "(" + strSubist + ")"
+        If Len(strKraj) <> 0 Then
+            strKraj = "(" + strKraj + ")"
             If Len(strFinal) <> 0 Then
-                strFinal += " and " + strSubist
+                strFinal += " and " + strKraj
             Else
-                strFinal = strSubist
+                strFinal = strKraj
             End If
         End If
         If Len(strZriadz) <> 0 Then
