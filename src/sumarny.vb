@@ -511,8 +511,8 @@ Public Class sumarny
     ''' row out of line.
     ''' </summary>
     Function urobRiadokO1(iRow)
-        Dim laz As String = dajTextJazyka(sumarO1(0, iRow))
-        Return ("│" & laz.PadRight(31) & "│  0100 │" & sumarO1(1, iRow).ToString.PadLeft(9) & "│" & sumarO1(2, iRow).ToString.PadLeft(9) & "│" & sumarO1(3, iRow).ToString.PadLeft(9) & "│" & sumarO1(4, iRow).ToString.PadLeft(9) & "│" & sumarO1(5, iRow).ToString.PadLeft(9) & "│" & sumarO1(6, iRow).ToString.PadLeft(9) & "│" & sumarO1(7, iRow).ToString.PadLeft(9) & "│" & sumarO1(8, iRow).ToString.PadLeft(9) & "│" & sumarO1(9, iRow).ToString.PadLeft(9) & "│" & sumarO1(10, iRow).ToString.PadLeft(9) & "│" & sumarO1(11, iRow).ToString.PadLeft(9) & "│")
+        Dim jazyk As String = dajTextJazyka(sumarO1(0, iRow))
+        Return ("│" & jazyk.PadRight(31) & "│  0100 │" & sumarO1(1, iRow).ToString.PadLeft(9) & "│" & sumarO1(2, iRow).ToString.PadLeft(9) & "│" & sumarO1(3, iRow).ToString.PadLeft(9) & "│" & sumarO1(4, iRow).ToString.PadLeft(9) & "│" & sumarO1(5, iRow).ToString.PadLeft(9) & "│" & sumarO1(6, iRow).ToString.PadLeft(9) & "│" & sumarO1(7, iRow).ToString.PadLeft(9) & "│" & sumarO1(8, iRow).ToString.PadLeft(9) & "│" & sumarO1(9, iRow).ToString.PadLeft(9) & "│" & sumarO1(10, iRow).ToString.PadLeft(9) & "│" & sumarO1(11, iRow).ToString.PadLeft(9) & "│")
     End Function
 
     Function urobRiadokKSO1()
@@ -524,8 +524,8 @@ Public Class sumarny
     ''' header.
     ''' </summary>
     Function urobRiadokO2(iRow)
-        Dim laz As String = dajTextJazyka(sumarO2(0, iRow))
-        Return ("│" & laz.PadRight(31) & "│ 0200│" & sumarO2(1, iRow).ToString.PadLeft(7) & "│" & sumarO2(2, iRow).ToString.PadLeft(7) & "│" & sumarO2(3, iRow).ToString.PadLeft(7) & "│" & sumarO2(4, iRow).ToString.PadLeft(7) & "│" & sumarO2(5, iRow).ToString.PadLeft(7) & "│" & sumarO2(6, iRow).ToString.PadLeft(7) & "│" & sumarO2(7, iRow).ToString.PadLeft(7) & "│" & sumarO2(8, iRow).ToString.PadLeft(7) & "│" & sumarO2(9, iRow).ToString.PadLeft(7) & "│" & sumarO2(10, iRow).ToString.PadLeft(7) & "│" & sumarO2(11, iRow).ToString.PadLeft(7) & "│" & sumarO2(12, iRow).ToString.PadLeft(7) & "│" & sumarO2(13, iRow).ToString.PadLeft(7) & "│" & sumarO2(14, iRow).ToString.PadLeft(7) & "│")
+        Dim jazyk As String = dajTextJazyka(sumarO2(0, iRow))
+        Return ("│" & jazyk.PadRight(31) & "│ 0200│" & sumarO2(1, iRow).ToString.PadLeft(7) & "│" & sumarO2(2, iRow).ToString.PadLeft(7) & "│" & sumarO2(3, iRow).ToString.PadLeft(7) & "│" & sumarO2(4, iRow).ToString.PadLeft(7) & "│" & sumarO2(5, iRow).ToString.PadLeft(7) & "│" & sumarO2(6, iRow).ToString.PadLeft(7) & "│" & sumarO2(7, iRow).ToString.PadLeft(7) & "│" & sumarO2(8, iRow).ToString.PadLeft(7) & "│" & sumarO2(9, iRow).ToString.PadLeft(7) & "│" & sumarO2(10, iRow).ToString.PadLeft(7) & "│" & sumarO2(11, iRow).ToString.PadLeft(7) & "│" & sumarO2(12, iRow).ToString.PadLeft(7) & "│" & sumarO2(13, iRow).ToString.PadLeft(7) & "│" & sumarO2(14, iRow).ToString.PadLeft(7) & "│")
     End Function
 
     Function urobRiadokKSO2()
