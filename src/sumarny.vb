@@ -242,16 +242,16 @@ Public Class sumarny
     ''' </summary>
     Sub prisumujO1O2(ByRef poleO1O2 As String(,), iOd As Integer, iDo As Integer)
         For ri As Integer = 0 To dv_01B.Count - 1
-            Dim izpr As Integer
-            For izpr = 0 To UBound(poleO1O2, 2)
-                If dv_01B(ri)("JAZMZN") = poleO1O2(0, izpr) Then Exit For
+            Dim indexJazyka As Integer
+            For indexJazyka = 0 To UBound(poleO1O2, 2)
+                If dv_01B(ri)("JAZMZN") = poleO1O2(0, indexJazyka) Then Exit For
             Next
-            If izpr > UBound(poleO1O2, 2) Then ' novy jazyk
-                If Len(poleO1O2(0, 0)) = 0 Then izpr = 0 Else ReDim Preserve poleO1O2(iDo - iOd + 1, izpr)
-                poleO1O2(0, izpr) = dv_01B(ri)("JAZMZN")
+            If indexJazyka > UBound(poleO1O2, 2) Then ' novy jazyk
+                If Len(poleO1O2(0, 0)) = 0 Then indexJazyka = 0 Else ReDim Preserve poleO1O2(iDo - iOd + 1, indexJazyka)
+                poleO1O2(0, indexJazyka) = dv_01B(ri)("JAZMZN")
             End If
             For c As Integer = iOd To iDo
-                poleO1O2(c - iOd + 1, izpr) += dv_01B(ri)(c)
+                poleO1O2(c - iOd + 1, indexJazyka) += dv_01B(ri)(c)
             Next
         Next
     End Sub
@@ -262,22 +262,22 @@ Public Class sumarny
         pocetStlpcov = iDo - iOd + 1
 
         For ri As Integer = 0 To dv_01B.Count - 1 ' prechadzam 01B sumujem 01A do poleO1
-            Dim izpr As Integer
-            For izpr = 0 To UBound(poleO1O2, 2)
-                If dv_01B(ri)("P_A") = poleO1O2(0, izpr) Then
+            Dim indexJazyka As Integer
+            For indexJazyka = 0 To UBound(poleO1O2, 2)
+                If dv_01B(ri)("P_A") = poleO1O2(0, indexJazyka) Then
                     For c As Integer = iOd To iDo
-                        poleO1O2(c - iOd + 1, izpr) += dv_01B(ri)(c)
+                        poleO1O2(c - iOd + 1, indexJazyka) += dv_01B(ri)(c)
                     Next
                     Exit For
                 End If
             Next
 
-            If izpr > UBound(poleO1O2, 2) Then
+            If indexJazyka > UBound(poleO1O2, 2) Then
                 If Len(poleO1O2(0, UBound(poleO1O2, 2))) = 0 Then
                     col_d_O1O2 = 0
                 Else
-                    ReDim Preserve poleO1O2(pocetStlpcov, izpr)
-                    col_d_O1O2 = izpr
+                    ReDim Preserve poleO1O2(pocetStlpcov, indexJazyka)
+                    col_d_O1O2 = indexJazyka
                 End If
                 For c As Integer = iOd To iDo
                     poleO1O2(c - iOd + 1, col_d_O1O2) = dv_01B(ri)(c)
