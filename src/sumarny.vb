@@ -294,9 +294,9 @@ Public Class sumarny
     ''' sumarO3(2).
     ''' </summary>
     Sub prisumujO3(irow)
-        Dim irozsah As Integer
-        For irozsah = 34 To 39
-            sumarO3(irozsah - 34) += dv_01A(irow).Item(irozsah)
+        Dim iStlpec As Integer
+        For iStlpec = 34 To 39
+            sumarO3(iStlpec - 34) += dv_01A(irow).Item(iStlpec)
         Next
     End Sub
 
@@ -305,9 +305,9 @@ Public Class sumarny
     ''' prisumujO3.
     ''' </summary>
     Sub prisumujO4(irow)
-        Dim irozsah As Integer
-        For irozsah = 40 To 45
-            sumarO4(irozsah - 40) += dv_01A(irow).Item(irozsah)
+        Dim iStlpec As Integer
+        For iStlpec = 40 To 45
+            sumarO4(iStlpec - 40) += dv_01A(irow).Item(iStlpec)
         Next
     End Sub
 
@@ -316,9 +316,9 @@ Public Class sumarny
     ''' sumarKS2(5).
     ''' </summary>
     Sub prisumujKS2(irow)
-        Dim irozsah As Integer
-        For irozsah = 20 To 33
-            sumarKS2(irozsah - 20) += dv_01A(irow).Item(irozsah)
+        Dim iStlpec As Integer
+        For iStlpec = 20 To 33
+            sumarKS2(iStlpec - 20) += dv_01A(irow).Item(iStlpec)
         Next
     End Sub
 
@@ -326,9 +326,9 @@ Public Class sumarny
     ''' Adds columns 9-19 of one school into sumarKS1(0..10).
     ''' </summary>
     Sub prisumujKS1(irow)
-        Dim irozsah As Integer
-        For irozsah = 9 To 19
-            sumarKS1(irozsah - 9) += dv_01A(irow).Item(irozsah)
+        Dim iStlpec As Integer
+        For iStlpec = 9 To 19
+            sumarKS1(iStlpec - 9) += dv_01A(irow).Item(iStlpec)
         Next
     End Sub
 
