@@ -135,14 +135,14 @@ Public Class sumarny
             sumarKS2(i) = 0
         Next
 
-        Dim pocetVsetkych As Integer
+        Dim poslednyIndex As Integer
         pocetSkol = 0
         pocetPridruzenych = 0
         ' This is the last index, not the count. The checks above ensure at least one row at this
         ' point.
-        pocetVsetkych = dv_01A.Count - 1
+        poslednyIndex = dv_01A.Count - 1
 
-        For i As Integer = 0 To pocetVsetkych
+        For i As Integer = 0 To poslednyIndex
             ' Only the exact value "0" counts as an associated school. Anything else counts as a
             ' standalone school, so the two counts always add up to dv_01A.Count.
             If dv_01A(i)("samsko") = "0" Then pocetPridruzenych += 1 Else pocetSkol += 1
