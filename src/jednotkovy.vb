@@ -31,7 +31,7 @@ Public Class jednotkovy
     Private Sub jednotkovy_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         Dim re, r1 As DataRow()
         Dim n As Integer = -1
-        Dim re1 As DataRelation
+        Dim rel As DataRelation
         Dim i As Integer
         Dim dt_r As New DataTable
         ' The tables and the relation must exist before the loop below reads ParentRelations.
@@ -39,9 +39,9 @@ Public Class jednotkovy
         iniDS_J()
         dt_r = ds_jednotkovy.Tables("sv18_01A")
         ReDim poleCombo(1, 0)
-        For Each re1 In dt_r.ParentRelations
+        For Each rel In dt_r.ParentRelations
             For Each v As DataRow In dt_r.Rows
-                re = v.GetParentRows(re1)
+                re = v.GetParentRows(rel)
                 For i = 0 To re.Length - 1 Step 1
                     n = n + 1
                     ReDim Preserve poleCombo(1, n)
@@ -827,8 +827,8 @@ Public Class jednotkovy
         ' constraint on register.kodsko and a foreign key on sv18_01A.kodsko. A duplicate kodsko
         ' in register.dbf, or an sv18_01A row whose kodsko is missing from register.dbf, makes
         ' Relations.Add throw and the form fails to load.
-        Dim re1 As New DataRelation("01A_REG", ds_jednotkovy.Tables("register").Columns("kodsko"), ds_jednotkovy.Tables("sv18_01A").Columns("kodsko"))
-        ds_jednotkovy.Relations.Add(re1)
+        Dim rel As New DataRelation("01A_REG", ds_jednotkovy.Tables("register").Columns("kodsko"), ds_jednotkovy.Tables("sv18_01A").Columns("kodsko"))
+        ds_jednotkovy.Relations.Add(rel)
         dv_01A.Table = ds_jednotkovy.Tables("sv18_01A")
         dv_01B.Table = ds_jednotkovy.Tables("sv18_01B")
 
