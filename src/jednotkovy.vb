@@ -581,7 +581,7 @@ Public Class jednotkovy
         Dim pole(1), i, x As Integer
         Dim dret As String
         dret = ret
-        ret = dret.PadLeft(CInt(dlz + Len(dret)) / 2).PadRight(dlz)
+        ret = dret.PadLeft((dlz + Len(dret)) / 2).PadRight(dlz)
         Return ret
     End Function
 
