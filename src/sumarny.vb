@@ -135,14 +135,14 @@ Public Class sumarny
             sumarKS2(i) = 0
         Next
 
-        Dim pocetVsetkych As Integer
+        Dim poslednyIndex As Integer
         pocetSkol = 0
         pocetPridruzenych = 0
         ' This is the last index, not the count. The checks above ensure at least one row at this
         ' point.
-        pocetVsetkych = dv_01A.Count - 1
+        poslednyIndex = dv_01A.Count - 1
 
-        For i As Integer = 0 To pocetVsetkych
+        For i As Integer = 0 To poslednyIndex
             ' Only the exact value "0" counts as an associated school. Anything else counts as a
             ' standalone school, so the two counts always add up to dv_01A.Count.
             If dv_01A(i)("samsko") = "0" Then pocetPridruzenych += 1 Else pocetSkol += 1
@@ -242,16 +242,16 @@ Public Class sumarny
     ''' </summary>
     Sub prisumujO1O2(ByRef poleO1O2 As String(,), iOd As Integer, iDo As Integer)
         For ri As Integer = 0 To dv_01B.Count - 1
-            Dim izpr As Integer
-            For izpr = 0 To UBound(poleO1O2, 2)
-                If dv_01B(ri)("JAZMZN") = poleO1O2(0, izpr) Then Exit For
+            Dim indexJazyka As Integer
+            For indexJazyka = 0 To UBound(poleO1O2, 2)
+                If dv_01B(ri)("JAZMZN") = poleO1O2(0, indexJazyka) Then Exit For
             Next
-            If izpr > UBound(poleO1O2, 2) Then ' novy jazyk
-                If Len(poleO1O2(0, 0)) = 0 Then izpr = 0 Else ReDim Preserve poleO1O2(iDo - iOd + 1, izpr)
-                poleO1O2(0, izpr) = dv_01B(ri)("JAZMZN")
+            If indexJazyka > UBound(poleO1O2, 2) Then ' novy jazyk
+                If Len(poleO1O2(0, 0)) = 0 Then indexJazyka = 0 Else ReDim Preserve poleO1O2(iDo - iOd + 1, indexJazyka)
+                poleO1O2(0, indexJazyka) = dv_01B(ri)("JAZMZN")
             End If
             For c As Integer = iOd To iDo
-                poleO1O2(c - iOd + 1, izpr) += dv_01B(ri)(c)
+                poleO1O2(c - iOd + 1, indexJazyka) += dv_01B(ri)(c)
             Next
         Next
     End Sub
@@ -262,22 +262,22 @@ Public Class sumarny
         pocetStlpcov = iDo - iOd + 1
 
         For ri As Integer = 0 To dv_01B.Count - 1 ' prechadzam 01B sumujem 01A do poleO1
-            Dim izpr As Integer
-            For izpr = 0 To UBound(poleO1O2, 2)
-                If dv_01B(ri)("P_A") = poleO1O2(0, izpr) Then
+            Dim indexJazyka As Integer
+            For indexJazyka = 0 To UBound(poleO1O2, 2)
+                If dv_01B(ri)("P_A") = poleO1O2(0, indexJazyka) Then
                     For c As Integer = iOd To iDo
-                        poleO1O2(c - iOd + 1, izpr) += dv_01B(ri)(c)
+                        poleO1O2(c - iOd + 1, indexJazyka) += dv_01B(ri)(c)
                     Next
                     Exit For
                 End If
             Next
 
-            If izpr > UBound(poleO1O2, 2) Then
+            If indexJazyka > UBound(poleO1O2, 2) Then
                 If Len(poleO1O2(0, UBound(poleO1O2, 2))) = 0 Then
                     col_d_O1O2 = 0
                 Else
-                    ReDim Preserve poleO1O2(pocetStlpcov, izpr)
-                    col_d_O1O2 = izpr
+                    ReDim Preserve poleO1O2(pocetStlpcov, indexJazyka)
+                    col_d_O1O2 = indexJazyka
                 End If
                 For c As Integer = iOd To iDo
                     poleO1O2(c - iOd + 1, col_d_O1O2) = dv_01B(ri)(c)
@@ -294,9 +294,9 @@ Public Class sumarny
     ''' sumarO3(2).
     ''' </summary>
     Sub prisumujO3(irow)
-        Dim irozsah As Integer
-        For irozsah = 34 To 39
-            sumarO3(irozsah - 34) += dv_01A(irow).Item(irozsah)
+        Dim iStlpec As Integer
+        For iStlpec = 34 To 39
+            sumarO3(iStlpec - 34) += dv_01A(irow).Item(iStlpec)
         Next
     End Sub
 
@@ -305,9 +305,9 @@ Public Class sumarny
     ''' prisumujO3.
     ''' </summary>
     Sub prisumujO4(irow)
-        Dim irozsah As Integer
-        For irozsah = 40 To 45
-            sumarO4(irozsah - 40) += dv_01A(irow).Item(irozsah)
+        Dim iStlpec As Integer
+        For iStlpec = 40 To 45
+            sumarO4(iStlpec - 40) += dv_01A(irow).Item(iStlpec)
         Next
     End Sub
 
@@ -316,9 +316,9 @@ Public Class sumarny
     ''' sumarKS2(5).
     ''' </summary>
     Sub prisumujKS2(irow)
-        Dim irozsah As Integer
-        For irozsah = 20 To 33
-            sumarKS2(irozsah - 20) += dv_01A(irow).Item(irozsah)
+        Dim iStlpec As Integer
+        For iStlpec = 20 To 33
+            sumarKS2(iStlpec - 20) += dv_01A(irow).Item(iStlpec)
         Next
     End Sub
 
@@ -326,9 +326,9 @@ Public Class sumarny
     ''' Adds columns 9-19 of one school into sumarKS1(0..10).
     ''' </summary>
     Sub prisumujKS1(irow)
-        Dim irozsah As Integer
-        For irozsah = 9 To 19
-            sumarKS1(irozsah - 9) += dv_01A(irow).Item(irozsah)
+        Dim iStlpec As Integer
+        For iStlpec = 9 To 19
+            sumarKS1(iStlpec - 9) += dv_01A(irow).Item(iStlpec)
         Next
     End Sub
 
@@ -511,8 +511,8 @@ Public Class sumarny
     ''' row out of line.
     ''' </summary>
     Function urobRiadokO1(iRow)
-        Dim laz As String = dajTextJazyka(sumarO1(0, iRow))
-        Return ("│" & laz.PadRight(31) & "│  0100 │" & sumarO1(1, iRow).ToString.PadLeft(9) & "│" & sumarO1(2, iRow).ToString.PadLeft(9) & "│" & sumarO1(3, iRow).ToString.PadLeft(9) & "│" & sumarO1(4, iRow).ToString.PadLeft(9) & "│" & sumarO1(5, iRow).ToString.PadLeft(9) & "│" & sumarO1(6, iRow).ToString.PadLeft(9) & "│" & sumarO1(7, iRow).ToString.PadLeft(9) & "│" & sumarO1(8, iRow).ToString.PadLeft(9) & "│" & sumarO1(9, iRow).ToString.PadLeft(9) & "│" & sumarO1(10, iRow).ToString.PadLeft(9) & "│" & sumarO1(11, iRow).ToString.PadLeft(9) & "│")
+        Dim jazyk As String = dajTextJazyka(sumarO1(0, iRow))
+        Return ("│" & jazyk.PadRight(31) & "│  0100 │" & sumarO1(1, iRow).ToString.PadLeft(9) & "│" & sumarO1(2, iRow).ToString.PadLeft(9) & "│" & sumarO1(3, iRow).ToString.PadLeft(9) & "│" & sumarO1(4, iRow).ToString.PadLeft(9) & "│" & sumarO1(5, iRow).ToString.PadLeft(9) & "│" & sumarO1(6, iRow).ToString.PadLeft(9) & "│" & sumarO1(7, iRow).ToString.PadLeft(9) & "│" & sumarO1(8, iRow).ToString.PadLeft(9) & "│" & sumarO1(9, iRow).ToString.PadLeft(9) & "│" & sumarO1(10, iRow).ToString.PadLeft(9) & "│" & sumarO1(11, iRow).ToString.PadLeft(9) & "│")
     End Function
 
     Function urobRiadokKSO1()
@@ -524,8 +524,8 @@ Public Class sumarny
     ''' header.
     ''' </summary>
     Function urobRiadokO2(iRow)
-        Dim laz As String = dajTextJazyka(sumarO2(0, iRow))
-        Return ("│" & laz.PadRight(31) & "│ 0200│" & sumarO2(1, iRow).ToString.PadLeft(7) & "│" & sumarO2(2, iRow).ToString.PadLeft(7) & "│" & sumarO2(3, iRow).ToString.PadLeft(7) & "│" & sumarO2(4, iRow).ToString.PadLeft(7) & "│" & sumarO2(5, iRow).ToString.PadLeft(7) & "│" & sumarO2(6, iRow).ToString.PadLeft(7) & "│" & sumarO2(7, iRow).ToString.PadLeft(7) & "│" & sumarO2(8, iRow).ToString.PadLeft(7) & "│" & sumarO2(9, iRow).ToString.PadLeft(7) & "│" & sumarO2(10, iRow).ToString.PadLeft(7) & "│" & sumarO2(11, iRow).ToString.PadLeft(7) & "│" & sumarO2(12, iRow).ToString.PadLeft(7) & "│" & sumarO2(13, iRow).ToString.PadLeft(7) & "│" & sumarO2(14, iRow).ToString.PadLeft(7) & "│")
+        Dim jazyk As String = dajTextJazyka(sumarO2(0, iRow))
+        Return ("│" & jazyk.PadRight(31) & "│ 0200│" & sumarO2(1, iRow).ToString.PadLeft(7) & "│" & sumarO2(2, iRow).ToString.PadLeft(7) & "│" & sumarO2(3, iRow).ToString.PadLeft(7) & "│" & sumarO2(4, iRow).ToString.PadLeft(7) & "│" & sumarO2(5, iRow).ToString.PadLeft(7) & "│" & sumarO2(6, iRow).ToString.PadLeft(7) & "│" & sumarO2(7, iRow).ToString.PadLeft(7) & "│" & sumarO2(8, iRow).ToString.PadLeft(7) & "│" & sumarO2(9, iRow).ToString.PadLeft(7) & "│" & sumarO2(10, iRow).ToString.PadLeft(7) & "│" & sumarO2(11, iRow).ToString.PadLeft(7) & "│" & sumarO2(12, iRow).ToString.PadLeft(7) & "│" & sumarO2(13, iRow).ToString.PadLeft(7) & "│" & sumarO2(14, iRow).ToString.PadLeft(7) & "│")
     End Function
 
     Function urobRiadokKSO2()
