@@ -10,8 +10,8 @@ Public Class Menu
     Private Sub Menu_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         Dim miesto As Integer
 
-        Dim blebus As Boolean
-        Dim blebu As Boolean
+        Dim registerNacitany As Boolean
+        Dim registerNajdeny As Boolean
         Dim tb As DataTable
         Dim Rel As DataRelation
         Dim dc(1) As DataColumn
@@ -59,9 +59,9 @@ Public Class Menu
         cmd = New OleDbCommand("select KOD_CIS, KOD_POLOZ,TXT_POLOZ , POZNAMKA ,KOD_POLOZ & '  - ' & TXT_POLOZ as citaj from jazmzn.dbf order by KOD_POLOZ ", con)
         da_01J.SelectCommand = cmd
         da_01J.Fill(ds_01ABJ, "JAZMZN")
-        ' blebus records whether the register is loaded. It is set True here so the catch below
+        ' registerNacitany records whether the register is loaded. It is set True here so the catch below
         ' can clear it.
-        blebus = True
+        registerNacitany = True
 
 
         ' Any failure reading register.dbf from the startup folder, not only a missing file, leads
@@ -74,13 +74,13 @@ Public Class Menu
             da_reg.Fill(ds_01ABJ, "register")
             Console.WriteLine("V menu naplnil dataset 01abj ****  tabulkou REGISTER")
         Catch ex As Exception
-            blebus = False
+            registerNacitany = False
         End Try
-        If Not (blebus) Then
+        If Not (registerNacitany) Then
             MessageBox.Show("V domovskom adresári sa nenašiel register.dbf, nasleduje dialóg na vyhľadanie!", "Oznam", MessageBoxButtons.OK, MessageBoxIcon.Exclamation, MessageBoxDefaultButton.Button1, MessageBoxOptions.ServiceNotification)
-            blebu = False
+            registerNajdeny = False
             ' Repeats until a file is picked or the user chooses to quit.
-            While Not (blebu)
+            While Not (registerNajdeny)
 
                 '*******************************************************
                 OpenFileDialog1.Filter = "Databázové súbory (*.dbf)|*.dbf"
@@ -111,12 +111,12 @@ Public Class Menu
                         Continue While
                     End Try
                     Console.WriteLine("V menu naplnil dataset tabulkou REGISTER")
-                    blebus = True
-                    blebu = True
+                    registerNacitany = True
+                    registerNajdeny = True
                 Else
                     If MessageBox.Show("Nebol nájdený register.dbf, končíte s programom (áno) ? alebo budete vyhľadávať (nie) ?", "Otázka", MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button1, MessageBoxOptions.ServiceNotification) = DialogResult.Yes Then
                         MessageBox.Show("Nie je dostupný žiaden register.dbf, program bude ukončený !", "Oznam", MessageBoxButtons.OK, MessageBoxIcon.Exclamation, MessageBoxDefaultButton.Button1, MessageBoxOptions.ServiceNotification)
-                        ' Exit While leaves blebus False, so the check below stops the load before
+                        ' Exit While leaves registerNacitany False, so the check below stops the load before
                         ' the code tables are read.
                         Me.Close()
                         Exit While
@@ -126,7 +126,7 @@ Public Class Menu
             End While
         End If
         ' Everything after this needs the register table.
-        If Not (blebus) Then
+        If Not (registerNacitany) Then
             Me.Close()
             Exit Sub
         End If
