@@ -81,7 +81,7 @@ Public Class protokol
         Next
         indexPola = -1
         ' poleKS2Chyby is reset here but poleKS1Chyby is not, so each call rebuilds the KS2 list
-        ' from scratch while the KS1 list depends on the reset at 712.
+        ' from scratch while the KS1 list depends on the reset in urobProtokol_Click.
         ReDim poleKS2Chyby(0)
         For i = 0 To 13
 
@@ -98,7 +98,7 @@ Public Class protokol
 
     ''' <summary>
     ''' Rows 0301..0305 are columns 34..38 and 0316 is column 39. Odd3Chyby is set only on a
-    ''' mismatch; otherwise it stays "" from 716 and only blank lines are printed.
+    ''' mismatch; otherwise it stays "" from urobProtokol_Click and only blank lines are printed.
     ''' </summary>
     Public Sub kontrolujO3(ByVal iRow)
 
@@ -637,8 +637,8 @@ Public Class protokol
                 End If
 
                 If ds_protokol.Tables("sv18_01A").Rows(iRow)("chyba_KS1") = True Or ds_protokol.Tables("sv18_01A").Rows(iRow)("chyba_KS2") = True Then
-                    ' Only the KS1 part of this first call is used. KS2 is checked again at 807,
-                    ' after poleS2 has been summed at 789, and kontrolujKS resets poleKS2Chyby
+                    ' Only the KS1 part of this first call is used. KS2 is checked again below,
+                    ' after poleS2 has been summed over the languages, and kontrolujKS resets poleKS2Chyby
                     ' itself, so only that second result is printed.
                     kontrolujKS(iRow, poleS1, poleS2)
                 End If
@@ -795,7 +795,7 @@ Public Class protokol
         If pocChybnych <> 0 Then
 
             For j = 0 To UBound(poleChybnychVykazov)
-                ' Find returns the first match, which is the heading written at 725; the missing
+                ' Find returns the first match, which is the heading written for the faulty report; the missing
                 ' list comes later and only names schools without a report.
                 RichTextBoxEx1.Select(RichTextBoxEx1.Find(poleChybnychVykazov(j)), poleChybnychVykazov(j).Length)
                 RichTextBoxEx1.SelectionFont = pismoV24
@@ -955,7 +955,7 @@ Public Class protokol
         ds_protokol.Clear()
         ds_protokol.Relations.Clear()
 
-        ' citaj starts with kodsko followed by " , ", which the Substring(0, 9) at 870 relies on.
+        ' citaj starts with kodsko followed by " , ", which the Substring(0, 9) in urobProtokol_Click relies on.
         ' Sorting by kodsko sets the order of the missing-report list.
         cmd = New OleDbCommand("select datzan as datzan,kodsko as kodsko,kodskom as kodskom,icrkoko as icrkoko,druhsk as druhsk ,zriadz as zriadz,formaz as formaz, psc as psc,nazovo as nazovo,adruli as adruli, adrobe as adrobe,kodsko & ' , ' & nazovo & ', ' & adruli & ', ' & adrobe AS citaj" _
                                 & " from register.dbf where druhsk ='813' order by kodsko", con_01ab)
@@ -975,7 +975,7 @@ Public Class protokol
         Dim relation As DataRelation
         ' Adding this relation with default constraints requires kodsko to be unique in register
         ' and every sv18_01A kodsko to be present there (register holds only druhsk '813');
-        ' otherwise Add throws. The lookup of dvNew_reg_p(0) at 725 depends on that.
+        ' otherwise Add throws. The lookup of dvNew_reg_p(0) in urobProtokol_Click depends on that.
         relation = New DataRelation("01A_REG", ds_protokol.Tables("register").Columns("kodsko"), ds_protokol.Tables("sv18_01A").Columns("kodsko"))
         ds_protokol.Relations.Add(relation)
 
