@@ -439,7 +439,6 @@ Module Module2
     ''' </summary>
     Sub naplnComboJazyky(ByVal indexOd As Object, ByVal indexDo As Object)
 
-        Dim cas_string As String
         Dim fPole As Integer
 
         Dim mal1 = ds_01J.Tables("JAZMZN").Rows.Count - 1
@@ -462,9 +461,8 @@ Module Module2
                 ' correction arrays are resized together and keep equal bounds.
                 If Not jeO1O2Nulove(fdvNew_01B, indexOd, indexDo) Then
                     lbj = lbj + 1
-                    cas_string = dajTextJazyka(dvNew_01B(fdvNew_01B)("JAZMZN"))
                     ReDim Preserve PoleJazykovComboOprava(lbj)
-                    PoleJazykovComboOprava(lbj) = cas_string
+                    PoleJazykovComboOprava(lbj) = dajTextJazyka(dvNew_01B(fdvNew_01B)("JAZMZN"))
 
                     ReDim Preserve poleJazykovSkratky_oprava(lbj)
                     poleJazykovSkratky_oprava(lbj) = dvNew_01B(fdvNew_01B)("JAZMZN")
