@@ -171,9 +171,8 @@ Public Class kriteria
     Private Sub VyberZCiselnika()
         Dim i As Integer
         If ktoreKriterium = "K" Then
-            Dim collecTion As CheckedListBox.CheckedItemCollection = Me.clbVsetko.CheckedItems
             Dim pole1(1) As String
-            For Each Item In collecTion
+            For Each Item In Me.clbVsetko.CheckedItems
                 poleGrid(0) = False
                 poleGrid(1) = "kraj"
                 ' Kraj items are plain strings like "3-Trenčiansky kraj": pole1(0) is the code and
